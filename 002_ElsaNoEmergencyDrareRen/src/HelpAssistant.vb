@@ -1,0 +1,4 @@
+Public Class HelpAssistant
+
+
+End Class
