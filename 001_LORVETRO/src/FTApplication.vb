@@ -26,15 +26,18 @@ Public Class FTApplication
             End Try
         End If
 
-        For Each dir As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "", IO.SearchOption.TopDirectoryOnly)
-            Dim di As New DirectoryInfo(dir)
-            If DateDiff(DateInterval.Day, di.LastWriteTime, Now) > 3 Then
-                Try
-                    Directory.Delete(di.FullName, True)
-                Catch ex As Exception
-                End Try
-            End If
-        Next
+        Try
+            For Each dir As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "", IO.SearchOption.TopDirectoryOnly)
+                Dim di As New DirectoryInfo(dir)
+                If DateDiff(DateInterval.Day, di.LastWriteTime, Now) > 3 Then
+                    Try
+                        Directory.Delete(di.FullName, True)
+                    Catch ex As Exception
+                    End Try
+                End If
+            Next
+        Catch
+        End Try
         Try
             Dim TempFolder As String = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "")
             Dim TempExist As Boolean = Directory.Exists(TempFolder)

@@ -24,7 +24,7 @@ Partial Class AeroUpdateForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AeroUpdateForm))
-        Me.AeroWizardControl1 = New LORVETRO.SystemComponents.AeroWizardControl()
+        Me.AeroWizardControl1 = New LORVETRO.AeroWizardControl()
         Me.WizardPage1 = New AeroWizard.WizardPage()
         Me.RichTextBox1 = New System.Windows.Forms.RichTextBox()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -176,7 +176,7 @@ Partial Class AeroUpdateForm
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents AeroWizardControl1 As LORVETRO.SystemComponents.AeroWizardControl
+    Friend WithEvents AeroWizardControl1 As LORVETRO.AeroWizardControl
     Friend WithEvents WizardPage1 As AeroWizard.WizardPage
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label

@@ -1,0 +1,2 @@
+' Forms share one UI thread: the tests run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
