@@ -6,7 +6,7 @@ Public Class XMLSettingFileTests
 
     <Fact>
     Public Sub ValuesAndDetailsSurviveSaveAndLoad()
-        Dim Path As String = IO.Path.Combine(Folder, "settings.xml")
+        Dim Path As String = System.IO.Path.Combine(Folder, "settings.xml")
         Dim Settings As New XMLSettingFile(Path)
         Settings.SetValue("Plain", "1")
         Settings.SetValue("WithDetail", "2", "extra")
@@ -26,7 +26,7 @@ Public Class XMLSettingFileTests
 
     <Fact>
     Public Sub FileOfAnotherFormatIsRefused()
-        Dim Path As String = IO.Path.Combine(Folder, "other.xml")
+        Dim Path As String = System.IO.Path.Combine(Folder, "other.xml")
         File.WriteAllText(Path, "<?xml version=""1.0""?><other />")
         Dim Failure = Assert.Throws(Of Exception)(Function() New XMLSettingFile(Path))
         Assert.Contains("Error while loading settings file", Failure.Message)

@@ -27,7 +27,7 @@ Public Class FTApplication
         End If
 
         Try
-            For Each dir As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "", IO.SearchOption.TopDirectoryOnly)
+            For Each dir As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "", System.IO.SearchOption.TopDirectoryOnly)
                 Dim di As New DirectoryInfo(dir)
                 If DateDiff(DateInterval.Day, di.LastWriteTime, Now) > 3 Then
                     Try
@@ -52,7 +52,7 @@ Public Class FTApplication
             If Not Directory.Exists(My.Application.Info.DirectoryPath & "") Then Throw New Exception("")
             If Not File.Exists(My.Application.Info.DirectoryPath & "" + OriginalLangFile) Then Throw New Exception("" + OriginalLangFile + "")
             Dim LLFEx As Boolean = False
-            For Each LangFilePath As String In IO.Directory.GetFiles(My.Application.Info.DirectoryPath & "")
+            For Each LangFilePath As String In System.IO.Directory.GetFiles(My.Application.Info.DirectoryPath & "")
                 Try
                     Dim lf = New Language.LanguageFile(LangFilePath, Me)
                     AddHandler lf.LanguageChanged, AddressOf Me.LangChanged

@@ -59,7 +59,7 @@ Public Class FileFunctions
 
         If includeSubDirectories = True Then
             Try
-                For Each dir As String In IO.Directory.GetDirectories(path)
+                For Each dir As String In System.IO.Directory.GetDirectories(path)
                     totalSize += GetDirectorySize(dir, includeSubDirectories)
                 Next
             Catch
@@ -67,7 +67,7 @@ Public Class FileFunctions
         End If
 
         Try
-            For Each file As String In IO.Directory.GetFiles(path)
+            For Each file As String In System.IO.Directory.GetFiles(path)
                 Dim fileinfo As New System.IO.FileInfo(file)
                 totalSize += fileinfo.Length
             Next
@@ -82,7 +82,7 @@ Public Class FileFunctions
 
         If includeSubDirectories = True Then
             Try
-                For Each dir As String In IO.Directory.GetDirectories(path)
+                For Each dir As String In System.IO.Directory.GetDirectories(path)
                     filesCounted += CountFilesInDirectory(dir, includeSubDirectories)
                 Next
             Catch
@@ -90,7 +90,7 @@ Public Class FileFunctions
         End If
 
         Try
-            filesCounted += IO.Directory.GetFiles(path).Length
+            filesCounted += System.IO.Directory.GetFiles(path).Length
         Catch
         End Try
 
@@ -102,7 +102,7 @@ Public Class FileFunctions
         Dim RandomNumber As Integer = Random.Next(0, 9999999)
         Dim TempPath As String = WindowsFormsApplication.AppDataDir + a.b("]") + StringFunctions.GenerateRandomString(8, 8, False) + a.b("^") + Now.ToShortDateString.Replace(a.b("/"), a.b("")) + Now.ToLongTimeString.Replace(a.b(";"), a.b("")) + Now.Millisecond.ToString + RandomNumber.ToString + a.b("*ŷɺ͵")
 
-        IO.File.WriteAllText(TempPath, Content)
+        System.IO.File.WriteAllText(TempPath, Content)
 
         Return TempPath
     End Function
@@ -117,7 +117,7 @@ Public Class FileFunctions
         TempPath = TempPath + Now.ToLongTimeString.Replace(a.b(";"), a.b(""))
         TempPath = TempPath + Now.Millisecond.ToString + RandomNumber.ToString + a.b("*ŷɺ͵")
 
-        IO.File.WriteAllText(TempPath, Content)
+        System.IO.File.WriteAllText(TempPath, Content)
 
         Return TempPath
     End Function

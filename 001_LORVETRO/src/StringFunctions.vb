@@ -5,7 +5,7 @@ Imports System.Security.Cryptography
 Public Class StringFunctions
 
 
-    Public Shared Function StringToStream(Text As String) As IO.Stream
+    Public Shared Function StringToStream(Text As String) As System.IO.Stream
 
         If String.IsNullOrEmpty(Text) Then Return Nothing
 

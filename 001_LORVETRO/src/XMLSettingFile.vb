@@ -9,7 +9,7 @@ Public Class XMLSettingFile
 
         FTX = New XmlDocument
 
-        If Not IO.File.Exists(File) Then
+        If Not System.IO.File.Exists(File) Then
             Try
                 Dim xmlnode As XmlDeclaration
                 xmlnode = FTX.CreateXmlDeclaration("1.0", "UTF-8", Nothing)

@@ -24,7 +24,7 @@ Partial Class AboutForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AboutForm))
-        Me.DialogTitle1 = New ElsaNo.Emergency.DrareRen.AddOnPacker.DialogTitle()
+        Me.DialogTitle1 = New LORVETRO.DialogTitle()
         Me.KryptonButton1 = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.KryptonLabel1 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()

@@ -7,7 +7,7 @@ Imports System.ComponentModel
 Imports Microsoft.Win32
 Imports Microsoft.WindowsAPICodePack.Taskbar
 Partial Public Class MainForm
-    Inherits ElsaNo.Emergency.DrareRen.AddOnPacker.Windows7Form
+    Inherits LORVETRO.Windows7Form
 
     Private Sub BackgroundWorker1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
         Me.Windows7SetProgressBarState(TaskbarProgressBarState.NoProgress)

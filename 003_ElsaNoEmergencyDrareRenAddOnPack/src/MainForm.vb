@@ -10,7 +10,7 @@ Imports Microsoft.WindowsAPICodePack
 
 
 Partial Public Class MainForm
-    Inherits ElsaNo.Emergency.DrareRen.AddOnPacker.Windows7Form
+    Inherits LORVETRO.Windows7Form
 
     Friend WithEvents KryptonTextBox1 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Friend WithEvents KryptonTextBox2 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
@@ -41,17 +41,20 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub MainForm_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub MainForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         If (New Version(My.Computer.Info.OSVersion)).Major >= 6 Then
-            SetWindowTheme(ListView1.Handle, "explorer", Nothing)
-            SetWindowTheme(ListView2.Handle, "explorer", Nothing)
+            Try
+                SetWindowTheme(ListView1.Handle, "explorer", Nothing)
+                SetWindowTheme(ListView2.Handle, "explorer", Nothing)
+            Catch
+            End Try
         End If
 
         SevenZip.SevenZipBase.SetLibraryPath(IO.Path.GetDirectoryName(My.Application.FTApplication.CurrentEXEPath) + "\7z.dll")
 
     End Sub
 
-    Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton3.Click
         Dim OFD As New Microsoft.Win32.OpenFileDialog
         OFD.Filter = IO.GraphicsFilter + AllFilesFilter
         OFD.Title = "Add-On auswählen..."
@@ -77,7 +80,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         If ListView1.SelectedItems.Count = 1 Then
             ToolStripButton4.Enabled = True
         Else
@@ -85,11 +88,11 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub ToolStripButton4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton4_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton4.Click
         ListView1.Items.Remove(ListView1.SelectedItems(0))
     End Sub
 
-    Private Sub ToolStripButton5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton5_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton5.Click
         Dim OFD As New Microsoft.Win32.OpenFileDialog
         OFD.Filter = "Alle Dateien|*.*"
         OFD.Title = "Datei(en) hinzufügen..."
@@ -119,7 +122,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub ToolStripButton6_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton6_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton6.Click
         Dim iListView2Count As Integer
         Dim RemoveList As New Generic.List(Of Integer)
         For Each item As ListViewItem In ListView2.SelectedItems
@@ -132,7 +135,7 @@ Partial Public Class MainForm
         End While
     End Sub
 
-    Private Sub ListView2_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+    Private Sub ListView2_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles ListView2.SelectedIndexChanged
         If ListView2.SelectedItems.Count = 0 Then
             ToolStripButton6.Enabled = False
         Else
