@@ -23,6 +23,7 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Enum PaletteBackStyle
         PanelClient
         PanelCustom
+        PanelCustom1
         InputControlStandalone
         HeaderSecondary
     End Enum

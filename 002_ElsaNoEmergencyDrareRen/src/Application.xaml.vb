@@ -3,7 +3,7 @@ Imports ElsaNo.MainLibrary
 
 Partial Public Class Application
 
-    Public FTApplication As ElsaNo.Emergency.DrareRen.FTApplication
+    Public FTApplication As LORVETRO.FTApplication
 
     Private Sub Application_DispatcherUnhandledException(ByVal sender As Object, ByVal e As System.Windows.Threading.DispatcherUnhandledExceptionEventArgs) Handles Me.DispatcherUnhandledException
         'Aufruf unserer Fehlermeldung aus der MainLibrary
@@ -12,7 +12,7 @@ Partial Public Class Application
 
     Private Sub Application_Startup(ByVal sender As Object, ByVal e As System.Windows.StartupEventArgs) Handles Me.Startup
         'Initialisiung des FTApplication Objekts. Dieses Objekt ist sehr wichtig und sollte in jedem Spiel verwendet werden!
-        FTApplication = New ElsaNo.Emergency.DrareRen.FTApplication("Emergency Rescue Services: The Berlin Mission", New Version(0, 2011, 10, 16), "http://www.studio.example/download/game_spielpacks/13/info.php", 2011, True, True, True, True, True, "https://kostenlos.donations.example/Spenden/Spenden.php?Webseite=6&Waehrung={0}&Summe={1}", My.Settings.LastLanguage)
+        FTApplication = New LORVETRO.FTApplication("Emergency Rescue Services: The Berlin Mission", New Version(0, 2011, 10, 16), "http://www.studio.example/download/game_spielpacks/13/info.php", 2011, True, True, True, True, True, "https://kostenlos.donations.example/Spenden/Spenden.php?Webseite=6&Waehrung={0}&Summe={1}", My.Settings.LastLanguage)
 
         'Handler initialisiern, der das FTApplication Objekt über die 
         'aktuelle Sprache geht wenn eine Spielinterne Sprache gewählt 

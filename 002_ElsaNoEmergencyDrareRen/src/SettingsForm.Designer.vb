@@ -44,7 +44,7 @@ Partial Class SettingsForm
         Me.KryptonComboBox4 = New ComponentFactory.Krypton.Toolkit.KryptonComboBox()
         Me.KryptonLabel8 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.KryptonManager1 = New ComponentFactory.Krypton.Toolkit.KryptonManager(Me.components)
-        Me.Windows7Palette1 = New ElsaNo.Emergency.DrareRen.Windows7Palette()
+        Me.Windows7Palette1 = New LORVETRO.Windows7Palette()
         CType(Me.KryptonPanel1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.KryptonPanel1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -592,5 +592,5 @@ Partial Class SettingsForm
     Friend WithEvents KryptonComboBox4 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
     Friend WithEvents KryptonLabel8 As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents KryptonManager1 As ComponentFactory.Krypton.Toolkit.KryptonManager
-    Friend WithEvents Windows7Palette1 As ElsaNo.Emergency.DrareRen.Windows7Palette
+    Friend WithEvents Windows7Palette1 As LORVETRO.Windows7Palette
 End Class

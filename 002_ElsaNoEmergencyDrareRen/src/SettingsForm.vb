@@ -183,15 +183,15 @@ Public Class SettingsForm
         For Each xn As Xml.XmlNode In xm2.ChildNodes(0).ChildNodes
             If xn.Name <> "root" Then
                 If xn.Attributes.GetNamedItem("key").Value = "render_distance" Then
-                    renderDistance = Convert.ToInt32(xn.InnerText)
+                    renderDistance = CInt(Val(xn.InnerText))
                 ElseIf xn.Attributes.GetNamedItem("key").Value = "detail_threshold" Then
-                    detailThreshold = Convert.ToInt32(xn.InnerText)
+                    detailThreshold = CInt(Val(xn.InnerText))
                 ElseIf xn.Attributes.GetNamedItem("key").Value = "weather" Then
                     If xn.InnerText = "1" Then
                         weather = False
                     End If
                 ElseIf xn.Attributes.GetNamedItem("key").Value = "animation_speed" Then
-                    gameSpeed = Convert.ToInt32(xn.InnerText)
+                    gameSpeed = CInt(Val(xn.InnerText))
                 End If
             End If
         Next
