@@ -38,11 +38,8 @@ Namespace SevenZip
     End Class
 
     Public MustInherit Class SevenZipBase
-        Private Shared LibraryPath As String
-
-        ''' <summary>Kept for the callers; the work is done by the 7z program.</summary>
+        ''' <summary>Nothing to load: the work is done by the 7z program.</summary>
         Public Shared Sub SetLibraryPath(Path As String)
-            LibraryPath = Path
         End Sub
 
         Protected Shared Function LocalPath(Path As String) As String
