@@ -31,14 +31,27 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
-    Public Sub SettingsFormReadsTheNumbersItWrites()
-        ' OK writes values such as "800.0" and "1.25"; its save cannot run under Mono (its error branch names WPF's MessageBox).
-        WriteGameSettings("800.0", "1.25")
+    Public Sub SettingsFormSavesOnlyWhatWasChanged()
+        WriteGameSettings("500", "20")
         Launcher.My.MySettings.Default.LastEM4Path = Folder
         Using Settings As New Launcher.SettingsForm
             Settings.Show()
-            Assert.Equal(0, Settings.KryptonComboBox2.SelectedIndex)
-            Assert.Equal(2, Settings.KryptonComboBox4.SelectedIndex)
+            Settings.KryptonTrackBar1.Value = 7
+            Settings.KryptonComboBox2.SelectedIndex = 4
+            Settings.KryptonButton2.PerformClick()
+            Assert.False(Settings.Visible)
+        End Using
+        Dim Game As String = File.ReadAllText(Path.Combine(Folder, "eu_em4.xml"))
+        Assert.Contains("key=""volume"" value=""0.7""", Game)
+        Assert.Contains("key=""width"" value=""1280""", Game)
+        Dim Options As String = File.ReadAllText(Path.Combine(Folder, "options.xml"))
+        Assert.Contains("""render_distance"">200.0<", Options)
+        Assert.Contains("""animation_speed"">20<", Options)
+        ' Opened again, the dialog reads the numbers it wrote ("200.0").
+        Using Settings As New Launcher.SettingsForm
+            Settings.Show()
+            Assert.Equal(7, Settings.KryptonTrackBar1.Value)
+            Assert.Equal(4, Settings.KryptonComboBox2.SelectedIndex)
         End Using
     End Sub
 
