@@ -15,11 +15,22 @@ Public Class LibraryJobsTests
 
     <Fact>
     Public Sub ExceptionFormShowsTheErrorAndItsTwoWaysOut()
-        Using Closer As New DialogCloser, Form As New AeroExceptionForm(App, New InvalidOperationException("kaputt"))
+        Dim Thrown As Exception = Nothing
+        Try
+            Throw New InvalidOperationException("kaputt")
+        Catch ex As Exception
+            Thrown = ex
+        End Try
+        Using Closer As New DialogCloser, Form As New AeroExceptionForm(App, Thrown)
             Form.Show()
             Assert.StartsWith("kaputt", Form.RichTextBox1.Text)
+            Assert.Contains(NameOf(ExceptionFormShowsTheErrorAndItsTwoWaysOut), Form.RichTextBox1.Text)
             Form.AeroCommandLink2.PerformClick()
             Assert.Contains("MSA", Closer.All)
+            ' The report goes to the crash-report host, which cannot be reached here: the failure is shown.
+            Form.AeroCommandLink1.PerformClick()
+            PumpUntil(Function() Closer.Seen.Count = 2)
+            Assert.Contains("download", Closer.Seen.Last())
         End Using
     End Sub
 
