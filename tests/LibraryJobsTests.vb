@@ -47,6 +47,7 @@ Public Class LibraryJobsTests
                 Assert.Equal(200000, New FileInfo(App.AppDataDir & "/New_Version.exe").Length)
                 CType(Form.Controls.Find("BackButton", True).Single(), Button).PerformClick()
                 Assert.Contains("update download", Closer.All)
+                Assert.Same(Form.WizardPage1, Form.AeroWizardControl1.SelectedPage)
             End Using
         End Using
     End Sub
