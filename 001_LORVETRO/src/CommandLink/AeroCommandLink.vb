@@ -53,8 +53,10 @@ Namespace CommandLink
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             e.Graphics.Clear(If(Parent IsNot Nothing, Parent.BackColor, SystemColors.Control))
             If ClientRectangle.Contains(PointToClient(MousePosition)) Then
-                e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(230, 240, 250)), 0, 0, Width - 1, Height - 1)
-                e.Graphics.DrawRectangle(New Pen(Color.FromArgb(180, 200, 230)), 0, 0, Width - 1, Height - 1)
+                Using Fill As New SolidBrush(Color.FromArgb(230, 240, 250)), Border As New Pen(Color.FromArgb(180, 200, 230))
+                    e.Graphics.FillRectangle(Fill, 0, 0, Width - 1, Height - 1)
+                    e.Graphics.DrawRectangle(Border, 0, 0, Width - 1, Height - 1)
+                End Using
             End If
 
             Dim TextLeft As Integer = 8
