@@ -131,8 +131,7 @@ Public Class AddOnPackerTests
         Dim Listing As String = Process7z("l " & Target)
         Assert.Contains("Structure.xml", Listing)
         Assert.Contains("Files" & Path.DirectorySeparatorChar & "e^", Listing)
-        ' The images are written with GDI+, which takes no backslash paths under Mono: only the folder is packed here.
-        Assert.Contains("Images", Listing)
+        Assert.Matches("Images[/\\]e\^\d+\^\d+\^\.jpeg", Listing)
     End Sub
 
     <Fact>

@@ -206,7 +206,9 @@ Partial Public Class MainForm
                 Try
                     Dim BMP As New System.Drawing.Bitmap(item.Tag.ToString)
                     Dim NewFileName As String = IO.Path.GetFileNameWithoutExtension(item.Text) + "^" + Now.Millisecond.ToString + "^" + (New Random).Next(12, 180).ToString + "^.jpeg"
-                    BMP.Save(TempZipperDir + "\Images\" + NewFileName, Imaging.ImageFormat.Jpeg)
+                    Using ImageStream As New System.IO.FileStream(TempZipperDir + "\Images\" + NewFileName, System.IO.FileMode.Create)
+                        BMP.Save(ImageStream, Imaging.ImageFormat.Jpeg)
+                    End Using
                 Catch ex As Exception
 
                 End Try
