@@ -27,6 +27,18 @@ Public Class LibraryJobsTests
             Assert.Contains(NameOf(ExceptionFormShowsTheErrorAndItsTwoWaysOut), Form.RichTextBox1.Text)
             Form.AeroCommandLink2.PerformClick()
             Assert.Contains("MSA", Closer.All)
+            ' With MSApp.exe on the PATH it is started, the error text as its arguments.
+            File.WriteAllText(Path.Combine(Folder, "MSApp.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & Path.Combine(Folder, "args.txt") & """" & vbLf)
+            Process.Start("chmod", "+x " & Path.Combine(Folder, "MSApp.exe")).WaitForExit()
+            Dim SearchPath As String = Environment.GetEnvironmentVariable("PATH")
+            Environment.SetEnvironmentVariable("PATH", Folder & Path.PathSeparator & SearchPath)
+            Try
+                Form.AeroCommandLink2.PerformClick()
+                PumpUntil(Function() File.Exists(Path.Combine(Folder, "args.txt")), 10)
+                Assert.Contains("kaputt", File.ReadAllText(Path.Combine(Folder, "args.txt")))
+            Finally
+                Environment.SetEnvironmentVariable("PATH", SearchPath)
+            End Try
             ' The report goes to the crash-report host, which cannot be reached here: the failure is shown.
             Form.AeroCommandLink1.PerformClick()
             PumpUntil(Function() Closer.Seen.Count = 2)
@@ -42,12 +54,15 @@ Public Class LibraryJobsTests
                 Assert.Contains("2.0", Form.Label3.Text)
                 Assert.Equal("Neu: alles", Form.RichTextBox1.Text)
                 CType(Form.Controls.Find("NextButton", True).Single(), Button).PerformClick()
-                PumpUntil(Function() Form.ProgressBar1.Value = 100)
+                ' The downloaded file is no program: starting it fails, and that is shown.
+                PumpUntil(Function() Closer.Seen.Count = 1)
                 Assert.Equal(100, Form.ProgressBar1.Value)
                 Assert.Equal(200000, New FileInfo(App.AppDataDir & "/New_Version.exe").Length)
                 CType(Form.Controls.Find("BackButton", True).Single(), Button).PerformClick()
                 Assert.Contains("update download", Closer.All)
                 Assert.Same(Form.WizardPage1, Form.AeroWizardControl1.SelectedPage)
+                ' The page names are hidden strings (blank): page 1 counts as page 2 and downloads once more.
+                PumpUntil(Function() Closer.Seen.Count = 3)
             End Using
         End Using
     End Sub
@@ -66,6 +81,11 @@ Public Class LibraryJobsTests
             Assert.Equal(100, Percent)
             Assert.False(Downloader.IsBusy)
             Assert.Equal(Body.Length, New FileInfo(Path.Combine(Folder, "a.bin")).Length)
+            ' A download that fails is not reported as completed.
+            Done = False
+            Downloader.DownloadFile("http://127.0.0.1:1/", Path.Combine(Folder, "f.bin"))
+            PumpUntil(Function() Not Downloader.IsBusy)
+            Assert.False(Done)
 
             NetworkFunctions.DownloadFile(Server.Url, Path.Combine(Folder, "c.bin"))
             Assert.Equal(Body, File.ReadAllBytes(Path.Combine(Folder, "c.bin")))
@@ -104,8 +124,8 @@ Public Class LibraryJobsTests
             End Using
             Assert.Equal(New Size(64, 32), ImageFunctions.GetSize(Wide, 64))
             Assert.Equal(New Size(30, 20), ImageFunctions.ResizeImage(Wide, 30, 20).Size)
-            Dim Square As Bitmap = ImageFunctions.ResizeImageWithoutStretching(Wide, 64, 64, Color.Transparent)
-            Assert.Equal(0, Square.GetPixel(32, 5).A)
+            Dim Square As Bitmap = ImageFunctions.ResizeImageWithoutStretching(Wide, 64, 64, Color.Blue)
+            Assert.Equal(Color.Blue.ToArgb(), Square.GetPixel(32, 5).ToArgb())
             Assert.Equal(Color.Red.ToArgb(), Square.GetPixel(32, 32).ToArgb())
             Dim Framed As Bitmap = ImageFunctions.ResizeImageWithBorder(Wide, 40, 40, 5)
             Assert.Equal(0, Framed.GetPixel(2, 20).A)
@@ -208,12 +228,10 @@ Public Class LibraryJobsTests
     <Fact>
     Public Sub SmallHelpers()
         Assert.True(ArrayFunctions.Contains({1, 2, 3}, 2))
-        Assert.False(ArrayFunctions.Contains({"a"}, "b"))
+        Assert.False(ArrayFunctions.Contains({"a"}, 1))
         Assert.Equal("Wache", StringFunctions.Encrypt(StringFunctions.Encrypt("Wache")))
         Assert.Equal(3, StringFunctions.CountTextInString("aa", "aaaa"))
-        Dim Stream As Stream = StringFunctions.StringToStream("Text")
-        Stream.Position = 0
-        Assert.Equal("Text", New StreamReader(Stream).ReadToEnd())
+        Assert.Equal("Text", New StreamReader(StringFunctions.StringToStream("Text")).ReadToEnd())
         Dim Random As String = StringFunctions.GenerateRandomString(8, 8)
         Assert.Equal(8, Random.Length)
         Dim Watch As Stopwatch = Stopwatch.StartNew()

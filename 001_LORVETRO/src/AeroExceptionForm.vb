@@ -28,6 +28,10 @@ Public Class AeroExceptionForm
             Me.AeroCommandLink2.HeaderText = "Error fix itself"
             Me.AeroCommandLink2.DescriptionText = "You can correct the error and can use the application. If this is not the case, then call the Microsoft support service."
             Me.Label1.Text = "The application " & FTWFA.ApplicationName & " have an unhandled exception. The exception occurred due to the last call:"
+            Me.AeroWizardControl1.BackButtonToolTipText = "Backward"
+            Me.AeroWizardControl1.CancelButtonText = "Cancel"
+            Me.AeroWizardControl1.FinishButtonText = "Finish"
+            Me.AeroWizardControl1.NextButtonText = "Next"
         End If
         AddHandler FTWB.WebsiteLoaded, AddressOf Loaded
         AddHandler FTWB.WebsiteLoadingFailed, AddressOf LoadingFailed
@@ -36,7 +40,7 @@ Public Class AeroExceptionForm
 
     Private Sub AeroCommandLink2_Click(sender As System.Object, e As System.EventArgs) Handles AeroCommandLink2.Click
         Try
-            Process.Start("MSApp.exe " & Text & vbNewLine & vbNewLine & RichTextBox1.Text.Replace(vbNewLine, " "))
+            Process.Start("MSApp.exe", Text & vbNewLine & vbNewLine & RichTextBox1.Text.Replace(vbNewLine, " "))
         Catch ex As Exception
             Dim anwendungc As String = Globalization.CultureInfo.CurrentCulture.EnglishName
             If anwendungc.Contains("German") Then
@@ -49,7 +53,7 @@ Public Class AeroExceptionForm
 
     Private Sub AeroCommandLink1_Click(sender As System.Object, e As System.EventArgs) Handles AeroCommandLink1.Click
         Try
-            FTWB.LoadWebsite("http://crashreport.example/report.php?app=" & FTWFA.ApplicationName & "&version=" & FTWFA.ApplicationVersion.ToString & "&message=" & ex.Message.Replace(vbNewLine, " ") & "&stacktrace=" & ex.StackTrace.Replace(vbNewLine, " ").Replace("  ", " "), "Kontaktformular", 3000)
+            FTWB.LoadWebsite("http://crashreport.example/report.php?app=" & FTWFA.ApplicationName & "&version=" & FTWFA.ApplicationVersion.ToString & "&message=" & Uri.EscapeDataString(ex.Message.Replace(vbNewLine, " ")) & "&stacktrace=" & Uri.EscapeDataString(ex.StackTrace.Replace(vbNewLine, " ").Replace("  ", " ")), "Kontaktformular", 3000)
         Catch
         End Try
     End Sub

@@ -19,7 +19,7 @@ Public Class AeroWizardControl
         ElseIf CultureName.Contains("Spanish (Spain, International Sort)") Then
             BackButtonToolTipText = "Hacia atras"
             CancelButtonText = "Cancelar"
-            FinishButtonText = ""
+            FinishButtonText = "Finalizar"
             NextButtonText = "Siguiente"
 
         ElseIf CultureName.Contains("German (Germany)") Then
@@ -95,7 +95,7 @@ Public Class AeroWizardControl
         ElseIf CultureName.Contains("Polish (Poland)") Then
             BackButtonToolTipText = "Wstecz"
             CancelButtonText = "Anuluj"
-            FinishButtonText = "Zako" & ChrW(323) & "cz"
+            FinishButtonText = "Zako" & ChrW(324) & "cz"
             NextButtonText = "Dalej"
         Else
             BackButtonToolTipText = "Backward"

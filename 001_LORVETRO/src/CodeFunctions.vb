@@ -121,7 +121,7 @@ Public Class CodeFunctions
             End If
         ElseIf Line.Contains("Byte") = True Then
             Dim Namesend As Integer = Line.Substring(7).IndexOf("!")
-            name = Line.Substring(16, Namesend)
+            name = Line.Substring(7, Namesend)
             Variable.SetAttribute("JŢɯͤ", name)
             Variable.SetAttribute("HŪɬͤ", LineNumber.ToString)
             Variable.SetAttribute("Pźɲͤ", "Byte")
@@ -153,7 +153,7 @@ Public Class CodeFunctions
         ElseIf Line.Contains("Short") = True Then
             Dim Namesend As Integer
             Namesend = Line.Substring(7).IndexOf("!")
-            name = Line.Substring(17, Namesend)
+            name = Line.Substring(7, Namesend)
             Variable.SetAttribute("JŢɯͤ", name)
             Variable.SetAttribute("HŪɬͤ", LineNumber.ToString)
             Variable.SetAttribute("Pźɲͤ", "Int16")
@@ -169,7 +169,7 @@ Public Class CodeFunctions
         ElseIf Line.Contains("Integer") = True Then
             Dim Namesend As Integer
             Namesend = Line.Substring(7).IndexOf("!")
-            name = Line.Substring(8, Namesend)
+            name = Line.Substring(7, Namesend)
             Variable.SetAttribute("JŢɯͤ", name)
             Variable.SetAttribute("HŪɬͤ", LineNumber.ToString)
             Variable.SetAttribute("Pźɲͤ", "Int32")

@@ -24,7 +24,7 @@ Public Class FileDownloader
         RaiseEvent ProgressChanged(CurPer)
     End Sub
     Private Sub FTW_Completed(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
-        RaiseEvent ProgressCompleted()
+        If e.Error Is Nothing AndAlso Not e.Cancelled Then RaiseEvent ProgressCompleted()
         LastPer = 0
         CurDl = False
     End Sub
@@ -78,7 +78,7 @@ Public Class WPFFileDownloader
         RaiseEvent ProgressChanged(CurPer)
     End Sub
     Private Sub FTW_Completed(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
-        RaiseEvent ProgressCompleted()
+        If e.Error Is Nothing AndAlso Not e.Cancelled Then RaiseEvent ProgressCompleted()
         LastPer = 0
         CurDl = False
     End Sub

@@ -10,6 +10,7 @@ Public Class ImageFunctions
         Dim ResultGraphics As Graphics = Graphics.FromImage(ResultImage)
 
         ResultGraphics.DrawImage(Image, New Rectangle(0, 0, Width, Height), 0, 0, Image.Width, Image.Height, GraphicsUnit.Pixel)
+        ResultGraphics.Dispose()
 
         Return ResultImage
     End Function
@@ -18,7 +19,9 @@ Public Class ImageFunctions
         Dim ResultImage As New Bitmap(Width, Height)
         Dim ResultGraphics As Graphics = Graphics.FromImage(ResultImage)
 
-        ResultGraphics.DrawRectangle(New Pen(BackgroundColor), 0, 0, Width, Height)
+        Using Background As New SolidBrush(BackgroundColor)
+            ResultGraphics.FillRectangle(Background, 0, 0, Width, Height)
+        End Using
 
         Dim ImageSize As Size = GetSize(Image, Width)
 
@@ -28,6 +31,7 @@ Public Class ImageFunctions
         Dim ImageHeight As Integer = (Height - ImageSize.Height) / 2
 
         ResultGraphics.DrawImage(Image, New Rectangle(ImageWidth, ImageHeight, ImageSize.Width, ImageSize.Height), 0, 0, Image.Width, Image.Height, GraphicsUnit.Pixel)
+        ResultGraphics.Dispose()
 
         Return ResultImage
     End Function
@@ -57,7 +61,9 @@ Public Class ImageFunctions
         Dim TempImage As Image
         Dim RetVal As Bitmap
 
-        TempImage = Image.FromStream(Response.GetResponseStream())
+        Dim Memory As New MemoryStream
+        Response.GetResponseStream().CopyTo(Memory)
+        TempImage = Image.FromStream(Memory)
 
         Response.Close()
 
@@ -82,15 +88,22 @@ Public Class ImageFunctions
         Dim ResultImage As New Bitmap(Width, Height)
         Dim ResultGraphics As Graphics = Graphics.FromImage(ResultImage)
 
-        ResultGraphics.DrawImage(Image, New Rectangle(BorderWidth, BorderWidth, Width - (2 * BorderWidth), Height - (2 * BorderWidth)), 0, 0, Image.Width - (2 * BorderWidth), Image.Height - (2 * BorderWidth), GraphicsUnit.Pixel)
+        ResultGraphics.DrawImage(Image, New Rectangle(BorderWidth, BorderWidth, Width - (2 * BorderWidth), Height - (2 * BorderWidth)), 0, 0, Image.Width, Image.Height, GraphicsUnit.Pixel)
+        ResultGraphics.Dispose()
 
         Return ResultImage
     End Function
 
-    Public Shared Function ConvertHBitmapToImage(ByVal Bitmap As System.Drawing.Bitmap) As BitmapImage
-        Dim RetVal As BitmapImage
+    <Runtime.InteropServices.DllImport("gdi32.dll")>
+    Private Shared Function DeleteObject(ByVal hObject As IntPtr) As Boolean
+    End Function
 
-        RetVal = System.Windows.Interop.Imaging.CreateBitmapSourceFromHBitmap(Bitmap.GetHbitmap(), IntPtr.Zero, System.Windows.Int32Rect.Empty, BitmapSizeOptions.FromEmptyOptions())
+    Public Shared Function ConvertHBitmapToImage(ByVal Bitmap As System.Drawing.Bitmap) As BitmapSource
+        Dim RetVal As BitmapSource
+        Dim HBitmap As IntPtr = Bitmap.GetHbitmap()
+
+        RetVal = System.Windows.Interop.Imaging.CreateBitmapSourceFromHBitmap(HBitmap, IntPtr.Zero, System.Windows.Int32Rect.Empty, BitmapSizeOptions.FromEmptyOptions())
+        DeleteObject(HBitmap)
 
         Return RetVal
     End Function

@@ -51,7 +51,7 @@ Public Class NetworkFunctions
         Dim WebResponse As System.Net.HttpWebResponse = WebRequest.GetResponse()
 
         Stream = WebResponse.GetResponseStream()
-        StreamReader = New StreamReader(Stream, System.Text.Encoding.Default)
+        StreamReader = New StreamReader(Stream, encoding)
 
         CharDataBuffer = StreamReader.ReadToEnd()
 
@@ -77,6 +77,7 @@ Public Class NetworkFunctions
 
         ContentLength = Response.Headers.Get(a.b("ł"))
         ParseResult = Int64.TryParse(ContentLength, Result)
+        Response.Close()
 
         If ParseResult = True Then
             RetVal = Result

@@ -12,6 +12,7 @@ Public Class StringFunctions
         Dim W As New StreamWriter(New MemoryStream)
         W.Write(Text)
         W.Flush()
+        W.BaseStream.Position = 0
         Return W.BaseStream
     End Function
 

@@ -72,18 +72,14 @@ Public Class WebBackgroundWorker
             Req.ContentType = ""
             Req.ContentLength = PostData.Length
 
-            Dim Str As Stream = Req.GetRequestStream
+            Using Str As Stream = Req.GetRequestStream
+                Str.Write(PostData, 0, PostData.Length)
+            End Using
 
-            Str.Write(PostData, 0, PostData.Length) : Str.Close()
-
-            Dim Web As HttpWebResponse = Req.GetResponse
-
-            Dim WebStream As Stream = Web.GetResponseStream
-            Dim Strm As New StreamReader(WebStream, Encoding.Default)
-
-            Dim SC As String = Strm.ReadToEnd
-
-            Strm.Close() : WebStream.Close() : Web.Close()
+            Dim SC As String
+            Using Web As HttpWebResponse = Req.GetResponse, WebStream As Stream = Web.GetResponseStream, Strm As New StreamReader(WebStream, UTF8)
+                SC = Strm.ReadToEnd
+            End Using
 
             FTBW.ReportProgress(100, SC)
         Catch ex As Exception

@@ -22,7 +22,7 @@ Public Class AeroUpdateForm
             Label2.Text = "Installiert:    " + WindowsFormsApplication.ApplicationVersion.ToString()
             Label3.Text = "Verfügbar:    " + UpdateVersion
             Label4.Text = "Größe:        " + FileFunctions.GetFormattedSize(UpdateFileSize)
-            Label6.Text = "Vom Entwickler bereitgestellt (v" + WindowsFormsApplication.ApplicationVersion.ToString() + "):"
+            Label6.Text = "Vom Entwickler bereitgestellt (v" + UpdateVersion + "):"
 
         Else
             Label1.Text = "A new version of " + WindowsFormsApplication.ApplicationName + " is available."
@@ -30,7 +30,7 @@ Public Class AeroUpdateForm
             Label3.Text = "Update Version:    " + UpdateVersion
             Label4.Text = "Update Size:        " + FileFunctions.GetFormattedSize(UpdateFileSize)
             Label5.Text = "This update is mandatory. If you do not update to this version, important functionality will be missing."
-            Label6.Text = "Provided by the developer (v" + WindowsFormsApplication.ApplicationVersion.ToString() + "):"
+            Label6.Text = "Provided by the developer (v" + UpdateVersion + "):"
             WizardPage2.Text = "Downloading updates"
             Me.Text = "Software update"
         End If
@@ -57,7 +57,7 @@ Public Class AeroUpdateForm
             Process.Start(FTWFA.AppDataDir + "\New_Version.exe")
             Process.GetCurrentProcess.Kill()
         Catch ex As Exception
-            'do nothing
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
