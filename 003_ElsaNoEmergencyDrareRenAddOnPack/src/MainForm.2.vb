@@ -69,7 +69,7 @@ Partial Public Class MainForm
         Dim XMLDoc As New XmlDocument
         XMLDoc.XmlResolver = Nothing
         XMLDoc.Load(Path)
-        Dim Base As XmlElement = XMLDoc.FirstChild
+        Dim Base As XmlElement = XMLDoc.DocumentElement
         Dim Info_AddOn_Title As String = My.Resources.Label_Empty
         Dim Info_AddOn_Author As String = My.Resources.Label_Empty
         Dim Info_AddOn_Version As String = My.Resources.Label_Empty
@@ -81,7 +81,7 @@ Partial Public Class MainForm
         Dim MapFilesFound As Boolean = False
         Dim ConfigFilesFound As Boolean = False
 
-        For Each CurrentElement As XmlElement In Base.ChildNodes
+        For Each CurrentElement As XmlElement In Base.SelectNodes("*")
             If CurrentElement.Name = "Info" Then
                 InfoFound = True
                 Info_AddOn_Title = CurrentElement.GetAttribute(My.Resources.Label_XML_Attribut_AddOn_Title)
@@ -91,12 +91,12 @@ Partial Public Class MainForm
                 Info_AddOn_Description = CurrentElement.GetAttribute(My.Resources.Label_XML_Attribut_AddOn_Description)
             ElseIf CurrentElement.Name = "Map" Then
                 MapFilesFound = True
-                For Each MapFile As XmlElement In CurrentElement.ChildNodes
+                For Each MapFile As XmlElement In CurrentElement.SelectNodes("*")
                     Info_AddOn_Map_Files.Add(MapFile.GetAttribute(My.Resources.Label_XML_Attribut_AddOn_File))
                 Next
             ElseIf CurrentElement.Name = "Configuration" Then
                 ConfigFilesFound = True
-                For Each ConfigFile As XmlElement In CurrentElement.ChildNodes
+                For Each ConfigFile As XmlElement In CurrentElement.SelectNodes("*")
                     Info_AddOn_Config_Files.Add(ConfigFile.GetAttribute(My.Resources.Label_XML_Attribut_AddOn_File))
                 Next
             End If
@@ -123,6 +123,7 @@ Partial Public Class MainForm
                     Dim XY = ImageFunctions.GetSize(MapFileAddOn, 64)
 
                     Me.ImageList1.Images.Add(ImageFunctions.ResizeImageWithoutStretching(MapFileAddOn, 64, 64, Color.Transparent))
+                    MapFileAddOn.Dispose()
                     MapSMALL.ImageIndex = Me.ImageList1.Images.Count - 1
                     Me.ListView1.Items.Add(MapSMALL)
                 Catch ex As Exception

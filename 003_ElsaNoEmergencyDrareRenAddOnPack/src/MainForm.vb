@@ -69,6 +69,7 @@ Partial Public Class MainForm
                     LVI.Tag = Image
                     Dim ImageSize As Size = GetSize(BMP, 64)
                     ImageList1.Images.Add(ResizeImageWithoutStretching(BMP, 64, 64, Color.Transparent))
+                    BMP.Dispose()
                     LVI.ImageIndex = ImageList1.Images.Count - 1
                     ListView1.Items.Add(LVI)
                 Catch ex As Exception
@@ -179,18 +180,24 @@ Partial Public Class MainForm
             Dim XMLDocRootNode As Xml.XmlElement = XMLDoc.CreateElement("FT_ERS_V2_ADDON_UNINSTALL")
             Dim XMLDocInfoNode As Xml.XmlElement = XMLDoc.CreateElement("Info")
 
-            XMLDocInfoNode.SetAttribute("Title", KryptonTextBox1.Text)
-            XMLDocInfoNode.SetAttribute("Author", KryptonTextBox2.Text)
-            XMLDocInfoNode.SetAttribute("First", KryptonTextBox3.Text)
-            XMLDocInfoNode.SetAttribute("Update", KryptonTextBox4.Text)
-            XMLDocInfoNode.SetAttribute("Description", KryptonRichTextBox1.Text)
+            Dim FileItems As ListViewItem() = Nothing, ImageItems As ListViewItem() = Nothing
+            Me.Invoke(New MethodInvoker(Sub()
+                                            XMLDocInfoNode.SetAttribute("Title", KryptonTextBox1.Text)
+                                            XMLDocInfoNode.SetAttribute("Author", KryptonTextBox2.Text)
+                                            XMLDocInfoNode.SetAttribute("First", KryptonTextBox3.Text)
+                                            XMLDocInfoNode.SetAttribute("Update", KryptonTextBox4.Text)
+                                            XMLDocInfoNode.SetAttribute("Description", KryptonRichTextBox1.Text)
+                                            FileItems = ListView2.Items.Cast(Of ListViewItem).ToArray()
+                                            ImageItems = ListView1.Items.Cast(Of ListViewItem).ToArray()
+                                        End Sub))
 
             XMLDocRootNode.AppendChild(XMLDocInfoNode)
 
             Dim XMLDocFiles As Xml.XmlElement = XMLDoc.CreateElement("Files")
 
-            For Each item As ListViewItem In ListView2.Items
-                Dim NewFileName As String = IO.Path.GetFileNameWithoutExtension(item.Text) + "^" + Now.ToLongTimeString.Replace(":", "-") + Now.Millisecond.ToString + "^" + (New Random).Next(12, 180).ToString + IO.Path.GetExtension(item.Text)
+            Dim Random As New Random
+            For Each item As ListViewItem In FileItems
+                Dim NewFileName As String = IO.Path.GetFileNameWithoutExtension(item.Text) + "^" + Now.ToLongTimeString.Replace(":", "-") + Now.Millisecond.ToString + "^" + Random.Next(12, 180).ToString + IO.Path.GetExtension(item.Text)
                 My.Computer.FileSystem.CopyFile(item.Text, TempZipperDir + "\Files\" + NewFileName)
                 Dim XMLDocFileNode As Xml.XmlElement = XMLDoc.CreateElement("File")
                 XMLDocFileNode.SetAttribute("InnerPath", NewFileName)
@@ -202,13 +209,14 @@ Partial Public Class MainForm
             XMLDoc.AppendChild(XMLDocRootNode)
             XMLDoc.Save(TempZipperDir + "\Structure.xml")
 
-            For Each item As ListViewItem In ListView1.Items
+            For Each item As ListViewItem In ImageItems
                 Try
                     Dim BMP As New System.Drawing.Bitmap(item.Tag.ToString)
-                    Dim NewFileName As String = IO.Path.GetFileNameWithoutExtension(item.Text) + "^" + Now.Millisecond.ToString + "^" + (New Random).Next(12, 180).ToString + "^.jpeg"
+                    Dim NewFileName As String = IO.Path.GetFileNameWithoutExtension(item.Text) + "^" + Now.Millisecond.ToString + "^" + Random.Next(12, 180).ToString + "^.jpeg"
                     Using ImageStream As New System.IO.FileStream(TempZipperDir + "\Images\" + NewFileName, System.IO.FileMode.Create)
                         BMP.Save(ImageStream, Imaging.ImageFormat.Jpeg)
                     End Using
+                    BMP.Dispose()
                 Catch ex As Exception
 
                 End Try
