@@ -91,6 +91,7 @@ Namespace SevenZip
 
     Public Class SevenZipExtractor
         Inherits SevenZipBase
+        Implements IDisposable
         Public Event Extracting As EventHandler(Of ProgressEventArgs)
         Public Event ExtractionFinished As EventHandler(Of EventArgs)
         Private ReadOnly ArchiveName As String
@@ -109,6 +110,10 @@ Namespace SevenZip
         ''' <summary>Extracts on a worker thread; Extracting and ExtractionFinished are raised from there.</summary>
         Public Sub BeginExtractArchive(Directory As String)
             ThreadPool.QueueUserWorkItem(Sub() ExtractArchive(Directory))
+        End Sub
+
+        ''' <summary>7z holds no handle between calls: nothing to release.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 

@@ -37,7 +37,9 @@ Public Class LauncherTests
         Using Settings As New Launcher.SettingsForm
             Settings.Show()
             Settings.KryptonTrackBar1.Value = 7
-            Settings.KryptonComboBox2.SelectedIndex = 4
+            Settings.KryptonComboBox2.SelectedIndex = 2
+            Settings.KryptonComboBox3.SelectedIndex = 0
+            Settings.KryptonComboBox4.SelectedIndex = 1
             Settings.KryptonButton2.PerformClick()
             Assert.False(Settings.Visible)
         End Using
@@ -45,13 +47,13 @@ Public Class LauncherTests
         Assert.Contains("key=""volume"" value=""0.7""", Game)
         Assert.Contains("key=""width"" value=""1280""", Game)
         Dim Options As String = File.ReadAllText(Path.Combine(Folder, "options.xml"))
-        Assert.Contains("""render_distance"">200.0<", Options)
-        Assert.Contains("""animation_speed"">20<", Options)
-        ' Opened again, the dialog reads the numbers it wrote ("200.0").
+        Assert.Contains("""render_distance"">400.0<", Options)
+        Assert.Contains("""weather"">0<", Options)
+        ' Opened again, the dialog reads the numbers it wrote ("400.0") as the entries chosen.
         Using Settings As New Launcher.SettingsForm
             Settings.Show()
             Assert.Equal(7, Settings.KryptonTrackBar1.Value)
-            Assert.Equal(4, Settings.KryptonComboBox2.SelectedIndex)
+            Assert.Equal({2, 0, 1}, {Settings.KryptonComboBox2.SelectedIndex, Settings.KryptonComboBox3.SelectedIndex, Settings.KryptonComboBox4.SelectedIndex})
         End Using
     End Sub
 

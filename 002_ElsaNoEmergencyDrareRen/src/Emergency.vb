@@ -28,8 +28,10 @@ Public Class Emergency
             Dim SoftwarePath() As String = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall").GetSubKeyNames
             For Each Path As String In SoftwarePath
                 Try
-                    Dim AppName As String = CStr(Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & Path).GetValue("DisplayName"))
-                    Dim InstallPath As String = CStr(Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & Path).GetValue("InstallLocation"))
+                    Dim Entry As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & Path)
+                    Dim AppName As String = CStr(Entry.GetValue("DisplayName"))
+                    Dim InstallPath As String = CStr(Entry.GetValue("InstallLocation"))
+                    Entry.Close()
                     If AppName = "Emergency 4" Then
                         StartPath = InstallPath
                     ElseIf AppName = "Notfallmanager 4" Then
@@ -56,8 +58,10 @@ Public Class Emergency
             Dim SoftwarePath() As String = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall").GetSubKeyNames
             For Each Path As String In SoftwarePath
                 Try
-                    Dim AppName As String = CStr(Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\" & Path).GetValue("DisplayName"))
-                    Dim InstallPath As String = CStr(Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\" & Path).GetValue("InstallLocation"))
+                    Dim Entry As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\" & Path)
+                    Dim AppName As String = CStr(Entry.GetValue("DisplayName"))
+                    Dim InstallPath As String = CStr(Entry.GetValue("InstallLocation"))
+                    Entry.Close()
                     If AppName = "Emergency 4" Then
                         StartPath = InstallPath
                     ElseIf AppName = "Notfallmanager 4" Then

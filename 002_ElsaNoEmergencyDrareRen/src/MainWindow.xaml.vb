@@ -252,9 +252,9 @@ Public Class MainWindow
 
         Dim zip As New SevenZipExtractor(My.Application.FTApplication.AppDataDir & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""))
 
-        zip.BeginExtractArchive(DataPath2)
         AddHandler zip.Extracting, AddressOf SevenZip_ProgressChanged
         AddHandler zip.ExtractionFinished, AddressOf SevenZip_Finished
+        zip.BeginExtractArchive(DataPath2)
         RadBusyIndicator.BusyContent = StringDecoder.DecodeString("")
 
     End Sub
@@ -337,6 +337,7 @@ Public Class MainWindow
     Private Sub UpdateWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim EnterpriseManagerPath As String = CType(e.Argument, String)
         Dim ResultMSG As String = StringDecoder.DecodeString("")
+        Dim Progress As Integer = 100
         Try
             For Each DirectoryString As String In Directory.GetDirectories(EnterpriseManagerPath, StringDecoder.DecodeString(""), SearchOption.AllDirectories)
                 Try
@@ -350,8 +351,9 @@ Public Class MainWindow
             NetworkFunctions.DownloadFile(StringDecoder.DecodeString(""), EnterpriseManagerPath & StringDecoder.DecodeString(""))
             ResultMSG &= StringDecoder.DecodeString("")
             SevenZipBase.SetLibraryPath(Path.GetDirectoryName(My.Application.FTApplication.CurrentEXEPath) & StringDecoder.DecodeString(""))
-            Dim zip As New SevenZipExtractor(EnterpriseManagerPath & StringDecoder.DecodeString(""))
-            zip.ExtractArchive(EnterpriseManagerPath)
+            Using zip As New SevenZipExtractor(EnterpriseManagerPath & StringDecoder.DecodeString(""))
+                zip.ExtractArchive(EnterpriseManagerPath)
+            End Using
             ResultMSG &= StringDecoder.DecodeString("")
             File.Delete(EnterpriseManagerPath & StringDecoder.DecodeString(""))
 
@@ -394,8 +396,9 @@ Public Class MainWindow
             End If
         Catch ex As Exception
             ResultMSG &= StringDecoder.DecodeString("") & ex.Message & StringDecoder.DecodeString("")
+            Progress = 99
         End Try
-        Me.FTBW.ReportProgress(100, ResultMSG)
+        Me.FTBW.ReportProgress(Progress, ResultMSG)
     End Sub
 
     Private Function IsInsideFolder(ByVal BaseFolder As String, ByVal TargetPath As String) As Boolean
@@ -405,12 +408,12 @@ Public Class MainWindow
     End Function
 
     Private Sub UpdateWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
-        If e.ProgressPercentage = 100 Then
+        If e.ProgressPercentage >= 99 Then
             Dim MessageText As String = CType(e.UserState, String)
             RadBusyIndicator.IsBusy = False
             RadBusyIndicator.Visibility = Windows.Visibility.Collapsed
             TaskbarItemInfo.ProgressState = Shell.TaskbarItemProgressState.None
-            File.WriteAllText(My.Settings.LastEM4Path & StringDecoder.DecodeString(""), StringFunctions.AESDecode(Me.CurrentVersionString, StringDecoder.DecodeString(""), 1, 1, 2, 0, 5, 6, 2, 7))
+            If e.ProgressPercentage = 100 Then File.WriteAllText(My.Settings.LastEM4Path & StringDecoder.DecodeString(""), StringFunctions.AESDecode(Me.CurrentVersionString, StringDecoder.DecodeString(""), 1, 1, 2, 0, 5, 6, 2, 7))
             GoToStartPage()
         End If
     End Sub
@@ -603,8 +606,9 @@ Public Class MainWindow
         If e.ProgressPercentage = 99 Then
             Dim ex As Exception = CType(e.UserState, Exception)
             Windows.Forms.MessageBox.Show(StringDecoder.DecodeString("") & My.Settings.LastEM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
+        Else
+            Windows.Forms.MessageBox.Show(StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
         End If
-        Windows.Forms.MessageBox.Show(StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
         Application.Current.Shutdown()
     End Sub
 

@@ -71,11 +71,11 @@ Public Class SettingsForm
                         If Me.KryptonComboBox2.SelectedIndex = 0 Then
                             xn.InnerText = "800.0"
                         ElseIf Me.KryptonComboBox2.SelectedIndex = 1 Then
-                            xn.InnerText = "600.0"
-                        ElseIf Me.KryptonComboBox2.SelectedIndex = 2 Then
-                            xn.InnerText = "700.0"
-                        ElseIf Me.KryptonComboBox2.SelectedIndex = 3 Then
                             xn.InnerText = "500.0"
+                        ElseIf Me.KryptonComboBox2.SelectedIndex = 2 Then
+                            xn.InnerText = "400.0"
+                        ElseIf Me.KryptonComboBox2.SelectedIndex = 3 Then
+                            xn.InnerText = "260.0"
                         ElseIf Me.KryptonComboBox2.SelectedIndex = 4 Then
                             xn.InnerText = "200.0"
                         End If
@@ -83,13 +83,13 @@ Public Class SettingsForm
                 ElseIf xn.Attributes.GetNamedItem("key").Value = "detail_threshold" Then
                     If ChangedMisc2 = True Then
                         If Me.KryptonComboBox3.SelectedIndex = 0 Then
-                            xn.InnerText = "600.0"
+                            xn.InnerText = "900.0"
                         ElseIf Me.KryptonComboBox3.SelectedIndex = 1 Then
-                            xn.InnerText = "200.0"
+                            xn.InnerText = "550.0"
                         ElseIf Me.KryptonComboBox3.SelectedIndex = 2 Then
-                            xn.InnerText = "300.0"
+                            xn.InnerText = "450.0"
                         ElseIf Me.KryptonComboBox3.SelectedIndex = 3 Then
-                            xn.InnerText = "400.0"
+                            xn.InnerText = "300.0"
                         ElseIf Me.KryptonComboBox3.SelectedIndex = 4 Then
                             xn.InnerText = "500.0"
                         End If
@@ -105,9 +105,9 @@ Public Class SettingsForm
                 ElseIf xn.Attributes.GetNamedItem("key").Value = "animation_speed" Then
                     If ChangedGameSpeed = True Then
                         If Me.KryptonComboBox4.SelectedIndex = 0 Then
-                            xn.InnerText = "1.25"
+                            xn.InnerText = "20"
                         ElseIf Me.KryptonComboBox4.SelectedIndex = 1 Then
-                            xn.InnerText = "1.5"
+                            xn.InnerText = "15"
                         Else
                             xn.InnerText = "1.25"
                         End If
