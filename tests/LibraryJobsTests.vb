@@ -28,14 +28,15 @@ Public Class LibraryJobsTests
             Form.AeroCommandLink2.PerformClick()
             Assert.Contains("MSA", Closer.All)
             ' With MSApp.exe on the PATH it is started, the error text as its arguments.
-            File.WriteAllText(Path.Combine(Folder, "MSApp.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & Path.Combine(Folder, "args.txt") & """" & vbLf)
-            Process.Start("chmod", "+x " & Path.Combine(Folder, "MSApp.exe")).WaitForExit()
+            Dim Script As String = Path.Combine(Folder, "MSApp.exe"), Arguments As String = Path.Combine(Folder, "args.txt")
+            File.WriteAllText(Script, "#!/bin/sh" & vbLf & "echo ""$@"" > """ & Arguments & """" & vbLf)
+            Process.Start("chmod", "+x " & Script).WaitForExit()
             Dim SearchPath As String = Environment.GetEnvironmentVariable("PATH")
             Environment.SetEnvironmentVariable("PATH", Folder & Path.PathSeparator & SearchPath)
             Try
                 Form.AeroCommandLink2.PerformClick()
-                PumpUntil(Function() File.Exists(Path.Combine(Folder, "args.txt")), 10)
-                Assert.Contains("kaputt", File.ReadAllText(Path.Combine(Folder, "args.txt")))
+                PumpUntil(Function() File.Exists(Arguments), 10)
+                Assert.Contains("kaputt", File.ReadAllText(Arguments))
             Finally
                 Environment.SetEnvironmentVariable("PATH", SearchPath)
             End Try
