@@ -67,7 +67,6 @@ Partial Public Class MainForm
                     Dim LVI As New ListViewItem()
                     LVI.Text = IO.Path.GetFileName(Image)
                     LVI.Tag = Image
-                    Dim ImageSize As Size = GetSize(BMP, 64)
                     ImageList1.Images.Add(ResizeImageWithoutStretching(BMP, 64, 64, Color.Transparent))
                     BMP.Dispose()
                     LVI.ImageIndex = ImageList1.Images.Count - 1

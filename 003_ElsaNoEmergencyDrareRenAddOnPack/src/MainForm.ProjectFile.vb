@@ -11,7 +11,7 @@ Partial Public Class MainForm
 
     Private Sub BackgroundWorker1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
         Me.Windows7SetProgressBarState(TaskbarProgressBarState.NoProgress)
-        Me.WaitForm.CloseWaitForm()
+        WaitForm.CloseWaitForm()
         If e.ProgressPercentage = 100 Then
             Dim TempFile As String = CStr(e.UserState)
             Do
@@ -21,13 +21,12 @@ Partial Public Class MainForm
                 Catch ex As Exception
                     If MessageBox.Show(My.Resources.Label_FailedModifyAddOn, My.Resources.Label_ApplicationName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = DialogResult.Yes Then
 
-                        Dim OpenFileDialog As New Microsoft.Win32.SaveFileDialog
+                        Dim SaveFileDialog As New Microsoft.Win32.SaveFileDialog
 
-                        OpenFileDialog.Filter = My.Resources.Label_OpenFileFilter
-                        OpenFileDialog.Title = My.Resources.Label_OpenAddOn
-                        Dim showdia = OpenFileDialog.ShowDialog
-                        If showdia = True Then
-                            Me.AddOnSaveArchivePath = OpenFileDialog.FileName()
+                        SaveFileDialog.Filter = My.Resources.Label_OpenFileFilter
+                        SaveFileDialog.Title = My.Resources.Label_OpenAddOn
+                        If SaveFileDialog.ShowDialog = True Then
+                            Me.AddOnSaveArchivePath = SaveFileDialog.FileName()
                             Continue Do
                         Else
                             'Abbruch
@@ -115,17 +114,15 @@ Partial Public Class MainForm
             Dim ConfigFilesError As Integer = 0
             For Each CurrentMapFile In Info_AddOn_Map_Files
                 Try
-                    Dim MapFileAddOn As New Bitmap(CurrentMapFile)
-                    Dim MapSMALL As New ListViewItem
-                    MapSMALL.Text = System.IO.Path.GetFileName(CurrentMapFile)
-                    MapSMALL.Tag = CurrentMapFile
+                    Dim MapBitmap As New Bitmap(CurrentMapFile)
+                    Dim MapListViewItem As New ListViewItem
+                    MapListViewItem.Text = System.IO.Path.GetFileName(CurrentMapFile)
+                    MapListViewItem.Tag = CurrentMapFile
 
-                    Dim XY = ImageFunctions.GetSize(MapFileAddOn, 64)
-
-                    Me.ImageList1.Images.Add(ImageFunctions.ResizeImageWithoutStretching(MapFileAddOn, 64, 64, Color.Transparent))
-                    MapFileAddOn.Dispose()
-                    MapSMALL.ImageIndex = Me.ImageList1.Images.Count - 1
-                    Me.ListView1.Items.Add(MapSMALL)
+                    Me.ImageList1.Images.Add(ImageFunctions.ResizeImageWithoutStretching(MapBitmap, 64, 64, Color.Transparent))
+                    MapBitmap.Dispose()
+                    MapListViewItem.ImageIndex = Me.ImageList1.Images.Count - 1
+                    Me.ListView1.Items.Add(MapListViewItem)
                 Catch ex As Exception
                     MapFilesError += 1
                 End Try
@@ -135,16 +132,16 @@ Partial Public Class MainForm
 
                 Try
                     If System.IO.File.Exists(CurrentConfigFile) Then
-                        Dim ConfigFileAddOn As New ListViewItem
-                        ConfigFileAddOn.Text = CurrentConfigFile
+                        Dim ConfigListViewItem As New ListViewItem
+                        ConfigListViewItem.Text = CurrentConfigFile
 
 
-                        Dim ConfigFileSize As Double = FileFunctions.GetFileSize(CurrentConfigFile)
-                        ConfigFileAddOn.SubItems.Add(FileFunctions.GetFormattedSize(ConfigFileSize))
+                        Dim ConfigFileSize As Long = FileFunctions.GetFileSize(CurrentConfigFile)
+                        ConfigListViewItem.SubItems.Add(FileFunctions.GetFormattedSize(ConfigFileSize))
 
                         Dim ConfigFileLastChange As Date = (New FileInfo(CurrentConfigFile)).LastWriteTime
-                        ConfigFileAddOn.SubItems.Add(ConfigFileLastChange.ToShortDateString & My.Resources.Label_SEP & ConfigFileLastChange.ToLongTimeString)
-                        Me.ListView2.Items.Add(ConfigFileAddOn)
+                        ConfigListViewItem.SubItems.Add(ConfigFileLastChange.ToShortDateString & My.Resources.Label_SEP & ConfigFileLastChange.ToLongTimeString)
+                        Me.ListView2.Items.Add(ConfigListViewItem)
                     Else
                         ConfigFilesError += 1
                     End If
@@ -178,8 +175,7 @@ Partial Public Class MainForm
         OpenFileDialog.Title = My.Resources.Label_OpenAddOn
         OpenFileDialog.Multiselect = True
 
-        Dim showdia = OpenFileDialog.ShowDialog
-        If showdia = True Then
+        If OpenFileDialog.ShowDialog = True Then
             Try
                 Me.OpenFile(OpenFileDialog.FileName)
             Catch ex As Exception
@@ -217,7 +213,7 @@ Partial Public Class MainForm
         Dim ConfigElement As XmlElement = XMLDoc.CreateElement("Configuration")
         For Each CurrentConfig As ListViewItem In Me.ListView2.Items
             Dim CurrentConfigElement As XmlElement = XMLDoc.CreateElement("ConfigFile")
-            CurrentConfigElement.SetAttribute(My.Resources.Label_XML_Attribut_AddOn_File, CStr(CurrentConfig.Text))
+            CurrentConfigElement.SetAttribute(My.Resources.Label_XML_Attribut_AddOn_File, CurrentConfig.Text)
             ConfigElement.AppendChild(CurrentConfigElement)
         Next
         base.AppendChild(ConfigElement)
@@ -233,8 +229,7 @@ Partial Public Class MainForm
 
         SaveFileDialog.Filter = My.Resources.Label_OpenFileFilter
         SaveFileDialog.Title = My.Resources.Label_SaveAddOn
-        Dim showdia = SaveFileDialog.ShowDialog
-        If showdia = True Then
+        If SaveFileDialog.ShowDialog = True Then
             Try
                 Me.SaveFile(SaveFileDialog.FileName)
                 Me.CurrentFile = SaveFileDialog.FileName
