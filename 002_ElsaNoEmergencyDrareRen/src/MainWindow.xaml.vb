@@ -18,12 +18,12 @@ Public Class MainWindow
     Dim LastScreenshotIndex As Integer = -1
     Dim FTDownloadServerWorker As New WebBackgroundWorker(StringDecoder.DecodeString(""), StringDecoder.DecodeString(""))
     Dim DownloadID As String = StringDecoder.DecodeString("")
-    Dim FTBW As New BackgroundWorker
-    Dim FTBW2 As New BackgroundWorker
-    Dim FTBW3 As New BackgroundWorker
-    Dim FTBW4 As New BackgroundWorker 'Uninstall
+    Dim UpdateWorker As New BackgroundWorker
+    Dim DataWorker As New BackgroundWorker
+    Dim ProcessWorker As New BackgroundWorker
+    Dim UninstallWorker As New BackgroundWorker
     Dim CurrentVersionString As String = StringDecoder.DecodeString("")
-    Dim StartAfterFTBW2 As Boolean = False
+    Dim StartAfterDataWorker As Boolean = False
     Dim EmergencyProcess As New Process
 
     Public Sub LoadLanguage()
@@ -38,9 +38,9 @@ Public Class MainWindow
             MinWidth = 1280
         End If
 
-        FTBW3.WorkerReportsProgress = True
-        AddHandler FTBW3.DoWork, AddressOf ProcessWorker_DoWork
-        AddHandler FTBW3.ProgressChanged, AddressOf ProcessWorker_ProgressChanged
+        ProcessWorker.WorkerReportsProgress = True
+        AddHandler ProcessWorker.DoWork, AddressOf ProcessWorker_DoWork
+        AddHandler ProcessWorker.ProgressChanged, AddressOf ProcessWorker_ProgressChanged
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
     End Sub
 
@@ -246,7 +246,7 @@ Public Class MainWindow
         Dim DataPath As String = My.Settings.LastEM4Path
         Dim DataPath2 As String = DataPath & StringDecoder.DecodeString("")
         If Not Directory.Exists(DataPath2) Then
-            Dim di As DirectoryInfo = Directory.CreateDirectory(DataPath2)
+            Directory.CreateDirectory(DataPath2)
         End If
         SevenZipBase.SetLibraryPath(Path.GetDirectoryName(My.Application.FTApplication.CurrentEXEPath) & StringDecoder.DecodeString(""))
 
@@ -260,9 +260,9 @@ Public Class MainWindow
     End Sub
 
     Private Sub SevenZip_ProgressChanged(ByVal sender As Object, ByVal e As SevenZip.ProgressEventArgs)
-        RadBusyIndicator.ProgressValue = 80 + Math.Round(0.2 * CType(e, SevenZip.PercentDoneEventArgs).PercentDone, 0)
-        TaskbarItemInfo.ProgressValue = (80 + Math.Round(0.2 * CType(e, SevenZip.PercentDoneEventArgs).PercentDone, 0)) / 100
-        Me.Title = StringDecoder.DecodeString("") & CType(e, SevenZip.PercentDoneEventArgs).PercentDone.ToString & StringDecoder.DecodeString("")
+        RadBusyIndicator.ProgressValue = 80 + Math.Round(0.2 * e.PercentDone, 0)
+        TaskbarItemInfo.ProgressValue = (80 + Math.Round(0.2 * e.PercentDone, 0)) / 100
+        Me.Title = StringDecoder.DecodeString("") & e.PercentDone.ToString & StringDecoder.DecodeString("")
     End Sub
 
     Private Sub SevenZip_Finished(ByVal sender As Object, ByVal e As EventArgs)
@@ -314,10 +314,10 @@ Public Class MainWindow
         RadBusyIndicator.IsBusy = True
         TaskbarItemInfo.ProgressState = Shell.TaskbarItemProgressState.Indeterminate
         StartButton.Content = StringDecoder.DecodeString("")
-        FTBW.WorkerReportsProgress = True
-        AddHandler Me.FTBW.DoWork, AddressOf Me.UpdateWorker_DoWork
-        AddHandler Me.FTBW.ProgressChanged, AddressOf Me.UpdateWorker_ProgressChanged
-        Me.FTBW.RunWorkerAsync(My.Settings.LastEM4Path & StringDecoder.DecodeString(""))
+        UpdateWorker.WorkerReportsProgress = True
+        AddHandler Me.UpdateWorker.DoWork, AddressOf Me.UpdateWorker_DoWork
+        AddHandler Me.UpdateWorker.ProgressChanged, AddressOf Me.UpdateWorker_ProgressChanged
+        Me.UpdateWorker.RunWorkerAsync(My.Settings.LastEM4Path & StringDecoder.DecodeString(""))
     End Sub
 
     Private Sub Update()
@@ -328,18 +328,18 @@ Public Class MainWindow
         RadBusyIndicator.IsBusy = True
         TaskbarItemInfo.ProgressState = Shell.TaskbarItemProgressState.Indeterminate
         StartButton.Content = StringDecoder.DecodeString("")
-        FTBW.WorkerReportsProgress = True
-        AddHandler Me.FTBW.DoWork, AddressOf Me.UpdateWorker_DoWork
-        AddHandler Me.FTBW.ProgressChanged, AddressOf Me.UpdateWorker_ProgressChanged
-        Me.FTBW.RunWorkerAsync(My.Settings.LastEM4Path & StringDecoder.DecodeString(""))
+        UpdateWorker.WorkerReportsProgress = True
+        AddHandler Me.UpdateWorker.DoWork, AddressOf Me.UpdateWorker_DoWork
+        AddHandler Me.UpdateWorker.ProgressChanged, AddressOf Me.UpdateWorker_ProgressChanged
+        Me.UpdateWorker.RunWorkerAsync(My.Settings.LastEM4Path & StringDecoder.DecodeString(""))
     End Sub
 
     Private Sub UpdateWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim EnterpriseManagerPath As String = CType(e.Argument, String)
+        Dim EM4Path As String = CType(e.Argument, String)
         Dim ResultMSG As String = StringDecoder.DecodeString("")
         Dim Progress As Integer = 100
         Try
-            For Each DirectoryString As String In Directory.GetDirectories(EnterpriseManagerPath, StringDecoder.DecodeString(""), SearchOption.AllDirectories)
+            For Each DirectoryString As String In Directory.GetDirectories(EM4Path, StringDecoder.DecodeString(""), SearchOption.AllDirectories)
                 Try
                     Directory.Delete(DirectoryString, True)
                     ResultMSG &= StringDecoder.DecodeString("") & DirectoryString & StringDecoder.DecodeString("")
@@ -348,27 +348,27 @@ Public Class MainWindow
                 End Try
             Next
 
-            NetworkFunctions.DownloadFile(StringDecoder.DecodeString(""), EnterpriseManagerPath & StringDecoder.DecodeString(""))
+            NetworkFunctions.DownloadFile(StringDecoder.DecodeString(""), EM4Path & StringDecoder.DecodeString(""))
             ResultMSG &= StringDecoder.DecodeString("")
             SevenZipBase.SetLibraryPath(Path.GetDirectoryName(My.Application.FTApplication.CurrentEXEPath) & StringDecoder.DecodeString(""))
-            Using zip As New SevenZipExtractor(EnterpriseManagerPath & StringDecoder.DecodeString(""))
-                zip.ExtractArchive(EnterpriseManagerPath)
+            Using zip As New SevenZipExtractor(EM4Path & StringDecoder.DecodeString(""))
+                zip.ExtractArchive(EM4Path)
             End Using
             ResultMSG &= StringDecoder.DecodeString("")
-            File.Delete(EnterpriseManagerPath & StringDecoder.DecodeString(""))
+            File.Delete(EM4Path & StringDecoder.DecodeString(""))
 
-            ResultMSG &= StringDecoder.DecodeString("") & EnterpriseManagerPath & StringDecoder.DecodeString("")
+            ResultMSG &= StringDecoder.DecodeString("") & EM4Path & StringDecoder.DecodeString("")
 
-            If File.Exists(EnterpriseManagerPath & StringDecoder.DecodeString("")) Then
-                Dim Files As Array = File.ReadAllLines(EnterpriseManagerPath & StringDecoder.DecodeString(""))
-                For Each Line As String In Files
+            If File.Exists(EM4Path & StringDecoder.DecodeString("")) Then
+                Dim Lines As Array = File.ReadAllLines(EM4Path & StringDecoder.DecodeString(""))
+                For Each Line As String In Lines
                     ResultMSG &= StringDecoder.DecodeString("") & Line & StringDecoder.DecodeString("")
                     If Line.Length > 2 Then
                         If Line.Substring(0, 2) = StringDecoder.DecodeString("") Then
                             Try
-                                If IsInsideFolder(EnterpriseManagerPath, EnterpriseManagerPath & Line.Substring(2)) Then
-                                    File.Delete(EnterpriseManagerPath & Line.Substring(2))
-                                    ResultMSG &= StringDecoder.DecodeString("") & EnterpriseManagerPath & Line.Substring(2) & StringDecoder.DecodeString("")
+                                If IsInsideFolder(EM4Path, EM4Path & Line.Substring(2)) Then
+                                    File.Delete(EM4Path & Line.Substring(2))
+                                    ResultMSG &= StringDecoder.DecodeString("") & EM4Path & Line.Substring(2) & StringDecoder.DecodeString("")
                                 Else
                                     ResultMSG &= StringDecoder.DecodeString("")
                                 End If
@@ -377,9 +377,9 @@ Public Class MainWindow
                             End Try
                         ElseIf Line.Substring(0, 2) = StringDecoder.DecodeString("") Then
                             Try
-                                If IsInsideFolder(EnterpriseManagerPath, EnterpriseManagerPath & Line.Substring(2)) Then
-                                    Directory.Delete(EnterpriseManagerPath & Line.Substring(2), True)
-                                    ResultMSG &= StringDecoder.DecodeString("") & EnterpriseManagerPath & Line.Substring(2) & StringDecoder.DecodeString("")
+                                If IsInsideFolder(EM4Path, EM4Path & Line.Substring(2)) Then
+                                    Directory.Delete(EM4Path & Line.Substring(2), True)
+                                    ResultMSG &= StringDecoder.DecodeString("") & EM4Path & Line.Substring(2) & StringDecoder.DecodeString("")
                                 Else
                                     ResultMSG &= StringDecoder.DecodeString("")
                                 End If
@@ -391,14 +391,14 @@ Public Class MainWindow
 
                     End If
                 Next
-                File.Delete(EnterpriseManagerPath & StringDecoder.DecodeString(""))
-                ResultMSG &= StringDecoder.DecodeString("") & EnterpriseManagerPath & StringDecoder.DecodeString("")
+                File.Delete(EM4Path & StringDecoder.DecodeString(""))
+                ResultMSG &= StringDecoder.DecodeString("") & EM4Path & StringDecoder.DecodeString("")
             End If
         Catch ex As Exception
             ResultMSG &= StringDecoder.DecodeString("") & ex.Message & StringDecoder.DecodeString("")
             Progress = 99
         End Try
-        Me.FTBW.ReportProgress(Progress, ResultMSG)
+        Me.UpdateWorker.ReportProgress(Progress, ResultMSG)
     End Sub
 
     Private Function IsInsideFolder(ByVal BaseFolder As String, ByVal TargetPath As String) As Boolean
@@ -409,7 +409,6 @@ Public Class MainWindow
 
     Private Sub UpdateWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
         If e.ProgressPercentage >= 99 Then
-            Dim MessageText As String = CType(e.UserState, String)
             RadBusyIndicator.IsBusy = False
             RadBusyIndicator.Visibility = Windows.Visibility.Collapsed
             TaskbarItemInfo.ProgressState = Shell.TaskbarItemProgressState.None
@@ -429,11 +428,11 @@ Public Class MainWindow
         RadBusyIndicator.IsIndeterminate = True
         RadBusyIndicator.IsBusy = True
         TaskbarItemInfo.ProgressState = Shell.TaskbarItemProgressState.Indeterminate
-        FTBW2.WorkerReportsProgress = True
-        RemoveHandler FTBW2.DoWork, AddressOf Me.DATAUWorker_DoWork
-        AddHandler Me.FTBW2.DoWork, AddressOf Me.DATAIWorker_DoWork
-        AddHandler Me.FTBW2.ProgressChanged, AddressOf Me.DATAWorker_ProgressChanged
-        Me.FTBW2.RunWorkerAsync(My.Settings.LastEM4Path)
+        DataWorker.WorkerReportsProgress = True
+        RemoveHandler DataWorker.DoWork, AddressOf Me.DATAUWorker_DoWork
+        AddHandler Me.DataWorker.DoWork, AddressOf Me.DATAIWorker_DoWork
+        AddHandler Me.DataWorker.ProgressChanged, AddressOf Me.DATAWorker_ProgressChanged
+        Me.DataWorker.RunWorkerAsync(My.Settings.LastEM4Path)
     End Function
 
     Private Function UninstallERSDATA()
@@ -443,29 +442,29 @@ Public Class MainWindow
         RadBusyIndicator.IsIndeterminate = True
         RadBusyIndicator.IsBusy = True
         TaskbarItemInfo.ProgressState = Shell.TaskbarItemProgressState.Indeterminate
-        FTBW2.WorkerReportsProgress = True
-        RemoveHandler FTBW2.DoWork, AddressOf Me.DATAIWorker_DoWork
-        AddHandler Me.FTBW2.DoWork, AddressOf Me.DATAUWorker_DoWork
-        AddHandler Me.FTBW2.ProgressChanged, AddressOf Me.DATAWorker_ProgressChanged
-        Me.FTBW2.RunWorkerAsync(My.Settings.LastEM4Path)
+        DataWorker.WorkerReportsProgress = True
+        RemoveHandler DataWorker.DoWork, AddressOf Me.DATAIWorker_DoWork
+        AddHandler Me.DataWorker.DoWork, AddressOf Me.DATAUWorker_DoWork
+        AddHandler Me.DataWorker.ProgressChanged, AddressOf Me.DATAWorker_ProgressChanged
+        Me.DataWorker.RunWorkerAsync(My.Settings.LastEM4Path)
     End Function
 
     Private Sub DATAIWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim EnterpriseManagerPath As String = CType(e.Argument, String)
+        Dim EM4Path As String = CType(e.Argument, String)
 
-        If Not Directory.Exists(EnterpriseManagerPath & StringDecoder.DecodeString("")) Then
-            Directory.CreateDirectory(EnterpriseManagerPath & StringDecoder.DecodeString(""))
+        If Not Directory.Exists(EM4Path & StringDecoder.DecodeString("")) Then
+            Directory.CreateDirectory(EM4Path & StringDecoder.DecodeString(""))
         End If
 
-        Dim list As Array = Directory.GetFiles(EnterpriseManagerPath & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), CType(SearchOption.AllDirectories, SearchOption))
+        Dim list As Array = Directory.GetFiles(EM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), SearchOption.AllDirectories)
 
         Try
             For Each s As String In list
                 If Not s.Contains(StringDecoder.DecodeString("")) Then
 
                     Dim GlobalPath, LocalPath As String
-                    GlobalPath = EnterpriseManagerPath & StringDecoder.DecodeString("") & s.Replace(EnterpriseManagerPath & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""))
-                    LocalPath = EnterpriseManagerPath & StringDecoder.DecodeString("") & s.Replace(EnterpriseManagerPath & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""))
+                    GlobalPath = EM4Path & StringDecoder.DecodeString("") & s.Replace(EM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""))
+                    LocalPath = EM4Path & StringDecoder.DecodeString("") & s.Replace(EM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""))
                     If Not File.Exists(LocalPath) Then
                         If File.Exists(GlobalPath) Then
                             If Not Directory.Exists(Path.GetDirectoryName(LocalPath)) Then
@@ -485,52 +484,52 @@ Public Class MainWindow
 
         End Try
 
-        Me.FTBW2.ReportProgress(100)
+        Me.DataWorker.ReportProgress(100)
 
     End Sub
 
     Private Sub DATAUWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim EnterpriseManagerPath As String = CType(e.Argument, String)
+        Dim EM4Path As String = CType(e.Argument, String)
 
         Try
-            If Directory.Exists(EnterpriseManagerPath & StringDecoder.DecodeString("")) Then
-                Dim list As Array = Directory.GetFiles(EnterpriseManagerPath & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), CType(SearchOption.AllDirectories, SearchOption))
+            If Directory.Exists(EM4Path & StringDecoder.DecodeString("")) Then
+                Dim list As Array = Directory.GetFiles(EM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), SearchOption.AllDirectories)
                 For Each s As String In list
-                    File.Copy(s, EnterpriseManagerPath & StringDecoder.DecodeString("") & s.Replace(EnterpriseManagerPath & StringDecoder.DecodeString(""), StringDecoder.DecodeString("")), True)
+                    File.Copy(s, EM4Path & StringDecoder.DecodeString("") & s.Replace(EM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString("")), True)
                 Next
             End If
 
-            If Directory.Exists(EnterpriseManagerPath & StringDecoder.DecodeString("")) Then
-                Directory.Delete(EnterpriseManagerPath & StringDecoder.DecodeString(""), True)
+            If Directory.Exists(EM4Path & StringDecoder.DecodeString("")) Then
+                Directory.Delete(EM4Path & StringDecoder.DecodeString(""), True)
             End If
 
         Catch ex As Exception
 
         End Try
 
-        Me.FTBW2.ReportProgress(100)
+        Me.DataWorker.ReportProgress(100)
     End Sub
 
     Private Sub DATAWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
         RadBusyIndicator.IsBusy = False
         RadBusyIndicator.Visibility = Windows.Visibility.Collapsed
         TaskbarItemInfo.ProgressState = Shell.TaskbarItemProgressState.None
-        If StartAfterFTBW2 Then
+        If StartAfterDataWorker Then
             If File.Exists(My.Settings.LastEM4Path & StringDecoder.DecodeString("")) Then
                 EmergencyProcess = Process.Start(My.Settings.LastEM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""))
-                Me.FTBW3.RunWorkerAsync(EmergencyProcess)
+                Me.ProcessWorker.RunWorkerAsync(EmergencyProcess)
             ElseIf File.Exists(My.Settings.LastEM4Path & StringDecoder.DecodeString("")) Then
                 EmergencyProcess = Process.Start(My.Settings.LastEM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""))
-                Me.FTBW3.RunWorkerAsync(EmergencyProcess)
+                Me.ProcessWorker.RunWorkerAsync(EmergencyProcess)
             End If
         End If
-        StartAfterFTBW2 = False
+        StartAfterDataWorker = False
     End Sub
 
     Private Sub ProcessWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim Emergency As Process = CType(e.Argument, Process)
         Emergency.WaitForExit()
-        Me.FTBW3.ReportProgress(100)
+        Me.ProcessWorker.ReportProgress(100)
     End Sub
 
     Private Sub ProcessWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
@@ -542,7 +541,7 @@ Public Class MainWindow
     End Sub
 
     Private Sub StartGameButton_Click(sender As Object, e As RoutedEventArgs)
-        StartAfterFTBW2 = True
+        StartAfterDataWorker = True
         InstallERSDATA()
     End Sub
 
@@ -584,27 +583,26 @@ Public Class MainWindow
             RadBusyIndicator.IsIndeterminate = True
             RadBusyIndicator.IsBusy = True
             TaskbarItemInfo.ProgressState = Shell.TaskbarItemProgressState.Indeterminate
-            FTBW4.WorkerReportsProgress = True
-            RemoveHandler FTBW4.DoWork, AddressOf Me.UninstallWorker_DoWork
-            AddHandler Me.FTBW4.DoWork, AddressOf Me.UninstallWorker_DoWork
-            AddHandler Me.FTBW4.ProgressChanged, AddressOf Me.UninstallWorker_ProgressChanged
-            Me.FTBW4.RunWorkerAsync(My.Settings.LastEM4Path)
+            UninstallWorker.WorkerReportsProgress = True
+            RemoveHandler UninstallWorker.DoWork, AddressOf Me.UninstallWorker_DoWork
+            AddHandler Me.UninstallWorker.DoWork, AddressOf Me.UninstallWorker_DoWork
+            AddHandler Me.UninstallWorker.ProgressChanged, AddressOf Me.UninstallWorker_ProgressChanged
+            Me.UninstallWorker.RunWorkerAsync(My.Settings.LastEM4Path)
         End If
     End Sub
 
     Private Sub UninstallWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim EnterpriseManagerPath As String = CType(e.Argument, String)
+        Dim EM4Path As String = CType(e.Argument, String)
         Try
-            Directory.Delete(EnterpriseManagerPath & StringDecoder.DecodeString(""), True)
-            FTBW4.ReportProgress(100)
+            Directory.Delete(EM4Path & StringDecoder.DecodeString(""), True)
+            UninstallWorker.ReportProgress(100)
         Catch ex As Exception
-            FTBW4.ReportProgress(99, ex)
+            UninstallWorker.ReportProgress(99, ex)
         End Try
     End Sub
 
     Private Sub UninstallWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
         If e.ProgressPercentage = 99 Then
-            Dim ex As Exception = CType(e.UserState, Exception)
             Windows.Forms.MessageBox.Show(StringDecoder.DecodeString("") & My.Settings.LastEM4Path & StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
         Else
             Windows.Forms.MessageBox.Show(StringDecoder.DecodeString(""), StringDecoder.DecodeString(""), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)

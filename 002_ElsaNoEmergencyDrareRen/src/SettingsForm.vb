@@ -5,8 +5,8 @@ Public Class SettingsForm
     Private ChangedResolution As Boolean = False
     Private ChangedMusic As Boolean = False
     Private ChangedShadow As Boolean = False
-    Private ChangedMisc1 As Boolean = False
-    Private ChangedMisc2 As Boolean = False
+    Private ChangedRenderDistance As Boolean = False
+    Private ChangedDetailThreshold As Boolean = False
     Private ChangedWeather As Boolean = False
     Private ChangedGameSpeed As Boolean = False
 
@@ -67,7 +67,7 @@ Public Class SettingsForm
         For Each xn As Xml.XmlNode In xm2.ChildNodes(0).ChildNodes
             If xn.Name <> "root" Then
                 If xn.Attributes.GetNamedItem("key").Value = "render_distance" Then
-                    If ChangedMisc1 = True Then
+                    If ChangedRenderDistance = True Then
                         If Me.KryptonComboBox2.SelectedIndex = 0 Then
                             xn.InnerText = "800.0"
                         ElseIf Me.KryptonComboBox2.SelectedIndex = 1 Then
@@ -81,7 +81,7 @@ Public Class SettingsForm
                         End If
                     End If
                 ElseIf xn.Attributes.GetNamedItem("key").Value = "detail_threshold" Then
-                    If ChangedMisc2 = True Then
+                    If ChangedDetailThreshold = True Then
                         If Me.KryptonComboBox3.SelectedIndex = 0 Then
                             xn.InnerText = "900.0"
                         ElseIf Me.KryptonComboBox3.SelectedIndex = 1 Then
@@ -116,7 +116,7 @@ Public Class SettingsForm
             End If
         Next
         Try
-            If ChangedMisc1 = True Or ChangedMisc2 = True Or ChangedWeather = True Or ChangedGameSpeed = True Then
+            If ChangedRenderDistance = True Or ChangedDetailThreshold = True Or ChangedWeather = True Or ChangedGameSpeed = True Then
                 xm2.Save(options)
             End If
         Catch ex As Exception
@@ -253,13 +253,13 @@ Public Class SettingsForm
 
     Private Sub KryptonComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles KryptonComboBox2.SelectedIndexChanged
         If IsLoading = False Then
-            ChangedMisc1 = True
+            ChangedRenderDistance = True
         End If
     End Sub
 
     Private Sub KryptonComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles KryptonComboBox3.SelectedIndexChanged
         If IsLoading = False Then
-            ChangedMisc2 = True
+            ChangedDetailThreshold = True
         End If
     End Sub
 
