@@ -417,11 +417,11 @@ Public Class MainWindow
         End If
     End Sub
 
-    Private Function GoToStartPage()
+    Private Sub GoToStartPage()
         Me.BeginStoryboard(Me.Resources(StringDecoder.DecodeString("")))
-    End Function
+    End Sub
 
-    Private Function InstallERSDATA()
+    Private Sub InstallERSDATA()
         RadBusyIndicator.Visibility = Windows.Visibility.Visible
         RadBusyIndicator.BusyContent = StringDecoder.DecodeString("")
         RadBusyIndicator.Content = StringDecoder.DecodeString("")
@@ -433,9 +433,9 @@ Public Class MainWindow
         AddHandler Me.DataWorker.DoWork, AddressOf Me.DATAIWorker_DoWork
         AddHandler Me.DataWorker.ProgressChanged, AddressOf Me.DATAWorker_ProgressChanged
         Me.DataWorker.RunWorkerAsync(My.Settings.LastEM4Path)
-    End Function
+    End Sub
 
-    Private Function UninstallERSDATA()
+    Private Sub UninstallERSDATA()
         RadBusyIndicator.Visibility = Windows.Visibility.Visible
         RadBusyIndicator.BusyContent = StringDecoder.DecodeString("")
         RadBusyIndicator.Content = StringDecoder.DecodeString("")
@@ -447,7 +447,7 @@ Public Class MainWindow
         AddHandler Me.DataWorker.DoWork, AddressOf Me.DATAUWorker_DoWork
         AddHandler Me.DataWorker.ProgressChanged, AddressOf Me.DATAWorker_ProgressChanged
         Me.DataWorker.RunWorkerAsync(My.Settings.LastEM4Path)
-    End Function
+    End Sub
 
     Private Sub DATAIWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim EM4Path As String = CType(e.Argument, String)
