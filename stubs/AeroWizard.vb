@@ -63,10 +63,10 @@ Namespace AeroWizard
                 Controls.Add(Page)
                 Page.BringToFront()
             Next
-            If Pages.Count > 0 Then Show(Pages(0))
+            If Pages.Count > 0 Then ShowPage(Pages(0))
         End Sub
 
-        Private Sub Show(Page As WizardPage)
+        Private Sub ShowPage(Page As WizardPage)
             If _SelectedPage IsNot Nothing Then _SelectedPage.Visible = False
             _SelectedPage = Page
             Page.Visible = True
@@ -96,13 +96,13 @@ Namespace AeroWizard
                 Return
             End If
             History.Push(SelectedPage)
-            Show(If(SelectedPage.NextPage, Pages(Pages.IndexOf(SelectedPage) + 1)))
+            ShowPage(If(SelectedPage.NextPage, Pages(Pages.IndexOf(SelectedPage) + 1)))
             RaiseEvent SelectedPageChanged(Me, EventArgs.Empty)
         End Sub
 
         Private Sub GoBack()
             If History.Count = 0 OrElse Not SelectedPage.ConfirmRollback() Then Return
-            Show(History.Pop())
+            ShowPage(History.Pop())
             RaiseEvent SelectedPageChanged(Me, EventArgs.Empty)
         End Sub
 
