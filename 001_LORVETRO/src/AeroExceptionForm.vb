@@ -16,8 +16,8 @@ Public Class AeroExceptionForm
         ex = Exception
 
         RichTextBox1.Text = ex.Message & vbNewLine & ex.StackTrace
-        Dim anwendungc As String = Globalization.CultureInfo.CurrentCulture.EnglishName
-        If anwendungc.Contains("German") Then
+        Dim CultureName As String = Globalization.CultureInfo.CurrentCulture.EnglishName
+        If CultureName.Contains("German") Then
             Me.WizardPage1.Text = FTWFA.ApplicationName
             Me.Label1.Text = "Folgende Ausnahme ist in " & FTWFA.ApplicationName & ", aufgrund des letzten Aufrufes aufgetreten:"
         Else
@@ -42,8 +42,8 @@ Public Class AeroExceptionForm
         Try
             Process.Start("MSApp.exe", Text & vbNewLine & vbNewLine & RichTextBox1.Text.Replace(vbNewLine, " "))
         Catch ex As Exception
-            Dim anwendungc As String = Globalization.CultureInfo.CurrentCulture.EnglishName
-            If anwendungc.Contains("German") Then
+            Dim CultureName As String = Globalization.CultureInfo.CurrentCulture.EnglishName
+            If CultureName.Contains("German") Then
                 MessageBox.Show("Die MSA Exe Datei konnte nicht gestartet werden. Bitte starten sie die Anwendung manuell.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
                 MessageBox.Show("MSA Exe file could not be launched. Please launch the program manually.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -59,8 +59,8 @@ Public Class AeroExceptionForm
     End Sub
 
     Private Sub LoadingFailed(ByVal ex As Exception)
-        Dim anwendungc As String = Globalization.CultureInfo.CurrentCulture.EnglishName
-        If anwendungc.Contains("German") Then
+        Dim CultureName As String = Globalization.CultureInfo.CurrentCulture.EnglishName
+        If CultureName.Contains("German") Then
             MessageBox.Show("Ihre Anfrage konnte wegen Fehlern beim Download nicht durchgeführt werden.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             MessageBox.Show("Your register query could not be executed because of errors in downloading. You can also send us an email to: support@software.example You will get it confirmed immediately.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -68,8 +68,8 @@ Public Class AeroExceptionForm
     End Sub
 
     Private Sub Loaded(ByVal SourceCode As String)
-        Dim anwendungc As String = Globalization.CultureInfo.CurrentCulture.EnglishName
-        If anwendungc.Contains("German") Then
+        Dim CultureName As String = Globalization.CultureInfo.CurrentCulture.EnglishName
+        If CultureName.Contains("German") Then
             MessageBox.Show("Ihr Fehler wurde erfolgreich an uns weitergeleitet und wird untersucht. Vielen Dank für Ihre Anregung. Wir melden uns", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             MessageBox.Show("Your error was successfully forwarded to us and is investigated. Thanks for your feedback. We will contact you if necessary. You can also write us an email to: support@software.example", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -8,8 +8,8 @@ Public Class CodeFunctions
         'Eingabe ist ein Pfad als String
         'Rückgabe ein XmlDocument welches über das /File Element alle Member Elemente enthält
         Dim File As New XmlDocument
-        Dim willkommen As XmlElement = File.CreateElement("")
-        willkommen.SetAttribute("BŪɮͤ", CodeFile)
+        Dim FileElement As XmlElement = File.CreateElement("")
+        FileElement.SetAttribute("BŪɮͤ", CodeFile)
 
         If System.IO.File.Exists(CodeFile) = True Then
 
@@ -33,54 +33,53 @@ Public Class CodeFunctions
                                 line = line.Substring(1)
                             Loop
                             If line.Contains("Namespace ") = True Then
-                                Dim msg = LoadNamespace(Lines, current, File)
-                                Dim NS = msg.XMLNode
-                                willkommen.AppendChild(NS)
-                                start = msg.NewLineIndex + 1
+                                Dim ergebnis = LoadNamespace(Lines, current, File)
+                                FileElement.AppendChild(ergebnis.XMLNode)
+                                start = ergebnis.NewLineIndex + 1
                             ElseIf line.Contains("Public Module ") = True Then
                                 Dim ergebnis = LoadClass(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Public Class ") = True Then
                                 Dim ergebnis = LoadClass(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Public Partial Class ") = True Then
                                 Dim ergebnis = LoadClass(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Friend Class ") = True Then
                                 Dim ergebnis = LoadClass(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Class ") = True Then
                                 Dim ergebnis = LoadClass(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Private Sub ") = True Then
                                 Dim ergebnis = LoadSub(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Public Sub ") = True Then
                                 Dim ergebnis = LoadSub(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Private Shared Function ") = True Then
                                 Dim ergebnis = LoadFunction(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Public Shared Function ") = True Then
                                 Dim ergebnis = LoadFunction(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Public Function ") = True Then
                                 Dim ergebnis = LoadFunction(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             ElseIf line.Contains("Private Function ") = True Then
                                 Dim ergebnis = LoadFunction(Lines, current, File)
                                 start = ergebnis.NewLineIndex + 1
-                                willkommen.AppendChild(ergebnis.XMLNode)
+                                FileElement.AppendChild(ergebnis.XMLNode)
                             End If
                         End If
                     End If
@@ -88,7 +87,7 @@ Public Class CodeFunctions
                 current += 1
             Loop
         End If
-        File.AppendChild(willkommen)
+        File.AppendChild(FileElement)
         Return File
     End Function
 #Region "Laden"

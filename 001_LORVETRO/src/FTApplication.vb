@@ -39,9 +39,8 @@ Public Class FTApplication
         Catch
         End Try
         Try
-            Dim TempFolder As String = (Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "")
-            Dim TempExist As Boolean = Directory.Exists(TempFolder)
-            If TempExist Then
+            Dim TempFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & ""
+            If Directory.Exists(TempFolder) Then
                 Directory.Delete(TempFolder, True)
             End If
         Catch
@@ -51,40 +50,40 @@ Public Class FTApplication
         If IsMultilingual Then
             If Not Directory.Exists(My.Application.Info.DirectoryPath & "") Then Throw New Exception("")
             If Not File.Exists(My.Application.Info.DirectoryPath & "" + OriginalLangFile) Then Throw New Exception("" + OriginalLangFile + "")
-            Dim LLFEx As Boolean = False
+            Dim LastLanguageFileFound As Boolean = False
             For Each LangFilePath As String In System.IO.Directory.GetFiles(My.Application.Info.DirectoryPath & "")
                 Try
                     Dim lf = New Language.LanguageFile(LangFilePath, Me)
                     AddHandler lf.LanguageChanged, AddressOf Me.LangChanged
                     Me.Languages.Add(lf)
                     If System.IO.Path.GetFileName(LangFilePath) = LastLanguageFile Then
-                        LLFEx = True
+                        LastLanguageFileFound = True
                         Me.CurrentLanguage = lf
                     ElseIf LangFilePath = LastLanguageFile Then
-                        LLFEx = True
+                        LastLanguageFileFound = True
                         Me.CurrentLanguage = lf
                     End If
                 Catch ex As Exception
                 End Try
             Next
-            If LLFEx = False Then
-                Dim OSLF As Boolean = False
+            If LastLanguageFileFound = False Then
+                Dim OSLanguageFound As Boolean = False
                 Dim OSLangName As String = CultureInfo.CurrentCulture.EnglishName
                 For Each lf As Language.LanguageFile In Me.Languages
                     If lf.OSLanguages.Contains(OSLangName) Then
-                        OSLF = True
+                        OSLanguageFound = True
                         Me.CurrentLanguage = lf
                     End If
                 Next
-                If OSLF = False Then
-                    Dim DFEx As Boolean = False
+                If OSLanguageFound = False Then
+                    Dim DefaultLanguageFileFound As Boolean = False
                     For Each lf As Language.LanguageFile In Me.Languages
                         If System.IO.Path.GetFileName(lf.FileName) = OriginalLangFile Then
-                            DFEx = True
+                            DefaultLanguageFileFound = True
                             Me.CurrentLanguage = lf
                         End If
                     Next
-                    If DFEx = False Then
+                    If DefaultLanguageFileFound = False Then
                         Throw New Exception("")
                     End If
                 End If
@@ -133,67 +132,67 @@ Public Class FTApplication
     Public MustUpdate As Boolean
     Private FTWBbplaced As New WebBackgroundWorker("", "")
     Private FTWBftwebsite As New WebBackgroundWorker("", "")
-    Private UpdateBlacedSuccess As Boolean = False
-    Private UpdateBlacedFailed As Boolean = False
-    Private UpdateBlacedResult As String = ""
+    Private UpdateBplacedSuccess As Boolean = False
+    Private UpdateBplacedFailed As Boolean = False
+    Private UpdateBplacedResult As String = ""
     Private UpdateFTWebsiteSuccess As Boolean = False
     Private UpdateFTWebsiteFailed As Boolean = False
     Private UpdateFTWebsiteResult As String = ""
     Private Sub UpdateAPIbplacedLoaded(ByVal SourceCode As String)
-        Me.UpdateBlacedSuccess = True
-        Me.UpdateBlacedResult = SourceCode
+        Me.UpdateBplacedSuccess = True
+        Me.UpdateBplacedResult = SourceCode
         If Me.UpdateFTWebsiteSuccess Then
             If Me.UpdateFTWebsiteResult = SourceCode Then
-                Me.HandleUdateXML(SourceCode)
+                Me.HandleUpdateXML(SourceCode)
             Else
                 Try
                     If NetworkFunctions.GetHTMLCode("https://api.updates.example/Projects/GeneralReady.ashx", 2 * 1000) = "Ready" Then
-                        Me.HandleUdateXML(Me.UpdateFTWebsiteResult)
+                        Me.HandleUpdateXML(Me.UpdateFTWebsiteResult)
                     Else
-                        Me.HandleUdateXML(SourceCode)
+                        Me.HandleUpdateXML(SourceCode)
                     End If
                 Catch ex As Exception
-                    Me.HandleUdateXML(SourceCode)
+                    Me.HandleUpdateXML(SourceCode)
                 End Try
             End If
         ElseIf Me.UpdateFTWebsiteFailed Then
-            Me.HandleUdateXML(SourceCode)
+            Me.HandleUpdateXML(SourceCode)
         End If
     End Sub
     Private Sub UpdateAPIbplacedLoadingFailed(ByVal ex As Exception)
-        Me.UpdateBlacedFailed = True
+        Me.UpdateBplacedFailed = True
         If Me.UpdateFTWebsiteSuccess Then
-            Me.HandleUdateXML(Me.UpdateFTWebsiteResult)
+            Me.HandleUpdateXML(Me.UpdateFTWebsiteResult)
         End If
     End Sub
     Private Sub UpdateAPIftwebsiteLoaded(ByVal SourceCode As String)
         Me.UpdateFTWebsiteSuccess = True
         Me.UpdateFTWebsiteResult = SourceCode
-        If Me.UpdateBlacedSuccess Then
-            If Me.UpdateBlacedResult = SourceCode Then
-                Me.HandleUdateXML(SourceCode)
+        If Me.UpdateBplacedSuccess Then
+            If Me.UpdateBplacedResult = SourceCode Then
+                Me.HandleUpdateXML(SourceCode)
             Else
                 Try
                     If NetworkFunctions.GetHTMLCode("https://api.updates.example/Projects/GeneralReady.ashx", 2 * 1000) = "Ready" Then
-                        Me.HandleUdateXML(SourceCode)
+                        Me.HandleUpdateXML(SourceCode)
                     Else
-                        Me.HandleUdateXML(Me.UpdateBlacedResult)
+                        Me.HandleUpdateXML(Me.UpdateBplacedResult)
                     End If
                 Catch ex As Exception
-                    Me.HandleUdateXML(Me.UpdateBlacedResult)
+                    Me.HandleUpdateXML(Me.UpdateBplacedResult)
                 End Try
             End If
-        ElseIf Me.UpdateBlacedFailed Then
-            Me.HandleUdateXML(SourceCode)
+        ElseIf Me.UpdateBplacedFailed Then
+            Me.HandleUpdateXML(SourceCode)
         End If
     End Sub
     Private Sub UpdateAPIftwebsiteLoadingFailed(ByVal ex As Exception)
         Me.UpdateFTWebsiteFailed = True
-        If Me.UpdateBlacedSuccess Then
-            Me.HandleUdateXML(Me.UpdateBlacedResult)
+        If Me.UpdateBplacedSuccess Then
+            Me.HandleUpdateXML(Me.UpdateBplacedResult)
         End If
     End Sub
-    Private Function HandleUdateXML(ByVal SourceCode As String)
+    Private Sub HandleUpdateXML(ByVal SourceCode As String)
         If Not SourceCode = "" Then
             Try
                 Dim language As String = System.Globalization.CultureInfo.CurrentCulture.EnglishName
@@ -237,7 +236,7 @@ Public Class FTApplication
             Catch ex As Exception
             End Try
         End If
-    End Function
+    End Sub
 
     Public ReadOnly Property CopyrightString
         Get

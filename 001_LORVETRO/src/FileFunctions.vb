@@ -5,7 +5,6 @@ Public Class FileFunctions
 
     Public Shared Function GetFormattedSize(ByVal Size As Long) As String
         Dim RetVal As String
-        Dim SizeText As String = Size.ToString
 
         If Size < 1024 Then
             RetVal = GetFormattedLongText(Size, a.b("GŽɷͧѲ"))
@@ -38,20 +37,16 @@ Public Class FileFunctions
         Dim FileStr As FileStream = File.OpenRead(Path)
         Dim MD5Object As New MD5CryptoServiceProvider
         Dim HashArray As Byte() = MD5Object.ComputeHash(FileStr)
-        Dim hash As String
 
         FileStr.Close()
 
-        hash = BitConverter.ToString(HashArray).Replace(a.b(","), "").ToLower()
-
-        Return hash
+        Return BitConverter.ToString(HashArray).Replace(a.b(","), "").ToLower()
     End Function
 
     Public Shared Function GetFileSize(ByVal Path As String) As Long
         Dim FileInfo As New FileInfo(Path)
-        Dim RetVal As Long = FileInfo.Length
 
-        Return RetVal
+        Return FileInfo.Length
     End Function
 
     Public Shared Function GetDirectorySize(ByVal path As String, ByVal includeSubDirectories As Boolean) As Long

@@ -50,16 +50,13 @@ Public Class ImageFunctions
             ImageWidth = Bitmap.Width / (Bitmap.Height / MaxWidthOrHeight)
         End If
 
-        Dim ImageSize As New Size(ImageWidth, ImageHeight)
-
-        Return ImageSize
+        Return New Size(ImageWidth, ImageHeight)
     End Function
 
     Public Shared Function LoadImageFromUrl(ByRef URL As String) As Bitmap
         Dim Req As HttpWebRequest = WebRequest.Create(URL)
         Dim Response As HttpWebResponse = Req.GetResponse()
         Dim TempImage As Image
-        Dim RetVal As Bitmap
 
         Dim Memory As New MemoryStream
         Response.GetResponseStream().CopyTo(Memory)
@@ -67,21 +64,15 @@ Public Class ImageFunctions
 
         Response.Close()
 
-        RetVal = TempImage
-
-        Return RetVal
+        Return TempImage
     End Function
 
     Public Shared Function LoadBitmapImageFromUrl(ByRef URL As String) As BitmapImage
-        Dim RetVal As New BitmapImage(New Uri(URL))
-
-        Return RetVal
+        Return New BitmapImage(New Uri(URL))
     End Function
 
     Public Shared Function LoadBitmapImageFromFile(ByRef File As String) As BitmapImage
-        Dim RetVal As New BitmapImage(New Uri(File))
-
-        Return RetVal
+        Return New BitmapImage(New Uri(File))
     End Function
 
     Public Shared Function ResizeImageWithBorder(ByVal Image As Image, ByVal Width As Integer, ByVal Height As Integer, ByVal BorderWidth As Integer) As Bitmap

@@ -41,12 +41,11 @@ Public Class Language
                 Dim cat As New Category()
                 cat.Name = node.Attributes(0).InnerText
                 cat.Items = New List(Of Item)
-                Dim TabStrip As New ComponentFactory.Krypton.Toolkit.KryptonContextMenuItems()
                 For Each node2 As System.Xml.XmlNode In node.ChildNodes
-                    Dim Tab As New Item()
-                    Tab.Name = node2.Name
-                    Tab.Value = node2.InnerText
-                    cat.Items.Add(Tab)
+                    Dim Itm As New Item()
+                    Itm.Name = node2.Name
+                    Itm.Value = node2.InnerText
+                    cat.Items.Add(Itm)
                 Next
                 Categories.Add(cat)
             Next
@@ -142,9 +141,9 @@ Public Class Language
         End Function
 
         Public Function HandleLanguageChange(ByVal ContextMenuItem As ComponentFactory.Krypton.Toolkit.KryptonContextMenuItem, ByVal DropDownButton As ComponentFactory.Krypton.Toolkit.KryptonDropButton, WindowsFormsApplication As FTApplication)
-            For Each kel As Language.LanguageFile In WindowsFormsApplication.Languages
-                If kel.DisplayName = ContextMenuItem.Text Then
-                    WindowsFormsApplication.CurrentLanguage = kel
+            For Each LanguageEntry As Language.LanguageFile In WindowsFormsApplication.Languages
+                If LanguageEntry.DisplayName = ContextMenuItem.Text Then
+                    WindowsFormsApplication.CurrentLanguage = LanguageEntry
                     DropDownButton.Text = WindowsFormsApplication.CurrentLanguage.DisplayName
                     DropDownButton.Values.Image = ImageFunctions.ResizeImage(WindowsFormsApplication.CurrentLanguage.GetBitmap, 16, 16)
                     RaiseEvent LanguageChanged()

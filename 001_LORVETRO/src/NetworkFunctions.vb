@@ -33,7 +33,6 @@ Public Class NetworkFunctions
 
     Public Shared Function GetHTMLCode(ByVal URL As String, Optional ByVal Timeout As Integer = 2000) As String
         'Создаем метод.
-        Dim HTMLCode As String
         Dim WebRequest As System.Net.HttpWebRequest
         Dim encoding As System.Text.UTF8Encoding
         Dim Stream As System.IO.Stream
@@ -59,13 +58,10 @@ Public Class NetworkFunctions
         Stream.Close()
         WebResponse.Close()
 
-        HTMLCode = CharDataBuffer
-
-        Return HTMLCode
+        Return CharDataBuffer
     End Function
 
     Public Shared Function GetHttpFileSize(ByVal URL As String) As Long
-        Dim RetVal As Long
         Dim Req As WebRequest = WebRequest.Create(URL)
 
         Req.Method = a.b("LņɃͅ")
@@ -80,12 +76,10 @@ Public Class NetworkFunctions
         Response.Close()
 
         If ParseResult = True Then
-            RetVal = Result
+            Return Result
         Else
-            RetVal = -1
+            Return -1
         End If
-
-        Return RetVal
     End Function
 
 End Class

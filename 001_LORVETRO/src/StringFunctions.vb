@@ -20,22 +20,17 @@ Public Class StringFunctions
 
         Dim textEncoding As System.Text.Encoding = New System.Text.UTF8Encoding()
         Dim utf8Decode As Decoder = textEncoding.GetDecoder()
-        Dim decodedText As String
         Dim todecode_byte As Byte() = Convert.FromBase64String(data)
         Dim charCount As Integer = utf8Decode.GetCharCount(todecode_byte, 0, todecode_byte.Length)
         Dim decoded_char As Char() = New [Char](charCount - 1) {}
 
         utf8Decode.GetChars(todecode_byte, 0, todecode_byte.Length, decoded_char, 0)
-        decodedText = New String(decoded_char)
-        Return decodedText
+        Return New String(decoded_char)
     End Function
 
     Public Shared Function Base64Encode(data As String) As String
 
-        Dim todecode_byte As Byte() = New Byte(data.Length - 1) {}
-        todecode_byte = Encoding.UTF8.GetBytes(data)
-        Dim encodedData As String = Convert.ToBase64String(todecode_byte)
-        Return encodedData
+        Return Convert.ToBase64String(Encoding.UTF8.GetBytes(data))
     End Function
 
     Public Shared Function MD5StringHash(strString As String) As String
@@ -94,13 +89,13 @@ Public Class StringFunctions
     End Function
 
     Public Shared Function Encrypt(Text As String)
-        Dim i As String
-        Dim a As String = ""
+        Dim Character As String
+        Dim Result As String = ""
         For x As Integer = 1 To Len(Text)
-            i = Chr(Asc(Mid(Text, x, 1)) Xor 121)
-            a &= i
+            Character = Chr(Asc(Mid(Text, x, 1)) Xor 121)
+            Result &= Character
         Next
-        Return a
+        Return Result
     End Function
 
     Public Shared Function AESDecode(Text As String, Password As String, ManipulationByte1 As Byte, ManipulationByte2 As Byte, ManipulationByte3 As Byte, ManipulationByte4 As Byte, ManipulationByte5 As Byte, ManipulationByte6 As Byte, ManipulationByte7 As Byte, ManipulationByte8 As Byte) As String

@@ -27,17 +27,17 @@ Public Class WebBackgroundWorker
     Private FTBW As New BackgroundWorker
     Private CurURL As String = ""
 
-    Private Class WebsiteLoadArgumentRange
+    Private Class WebsiteLoadArguments
         Public URL As String
         Public POSTData As String
-        Public Timeout As String
+        Public Timeout As Integer
 
         Public Username As String
         Public Password As String
     End Class
     Public Function LoadWebsite(ByVal URL As String, Optional ByVal POSTData As String = "", Optional ByVal Timeout As Integer = 3000)
         If (CurWorking = True) Then Throw New Exception("")
-        Dim Args As New WebsiteLoadArgumentRange
+        Dim Args As New WebsiteLoadArguments
 
         With Args
             .URL = URL
@@ -55,7 +55,7 @@ Public Class WebBackgroundWorker
         CurURL = URL
     End Function
     Private Sub FTBW_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim Arg As WebsiteLoadArgumentRange = e.Argument
+        Dim Arg As WebsiteLoadArguments = e.Argument
 
         Try
             Dim UTF8 As New UTF8Encoding

@@ -3,26 +3,26 @@ Imports Microsoft.WindowsAPICodePack.Taskbar
 Public Class Windows7Form
     Inherits System.Windows.Forms.Form
     Private TBM As TaskbarManager
-    Private TBMAvaible = False
+    Private TBMAvailable = False
 
     Sub New()
         StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
     End Sub
 
     Function Windows7SetOverlayIcon(Icon As System.Drawing.Icon, Text As String)
-        If TBMAvaible = True Then
+        If TBMAvailable = True Then
             TBM.SetOverlayIcon(Icon, Text)
         End If
     End Function
 
     Function Windows7SetProgressBarState(TaskbarProgressBarState As TaskbarProgressBarState)
-        If TBMAvaible = True Then
+        If TBMAvailable = True Then
             TBM.SetProgressState(TaskbarProgressBarState)
         End If
     End Function
 
     Function Windows7SetProgressBarValue(Value As Integer, Maximum As Integer)
-        If TBMAvaible = True Then
+        If TBMAvailable = True Then
             TBM.SetProgressValue(Value, Maximum)
         End If
     End Function
@@ -35,7 +35,7 @@ Public Class Windows7Form
     Private Sub Windows7Form_Shown(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
         If TaskbarManager.IsPlatformSupported Then
             TBM = TaskbarManager.Instance
-            TBMAvaible = True
+            TBMAvailable = True
         End If
     End Sub
 
@@ -44,7 +44,7 @@ Public Class Windows7Form
     ''' </summary>
     ReadOnly Property Windows7FeaturesAvaible As Boolean
         Get
-            Return TBMAvaible
+            Return TBMAvailable
         End Get
     End Property
 End Class

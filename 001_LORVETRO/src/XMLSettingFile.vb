@@ -92,12 +92,12 @@ Public Class XMLSettingFile
         Next
 
         If Not Saved Then
-            Dim ncel As XmlElement = FTX.CreateElement(SettingName)
-            ncel.InnerText = Value
+            Dim NewElement As XmlElement = FTX.CreateElement(SettingName)
+            NewElement.InnerText = Value
             If Detail <> "" Then
-                ncel.SetAttribute("Detail", Detail)
+                NewElement.SetAttribute("Detail", Detail)
             End If
-            Root.AppendChild(ncel)
+            Root.AppendChild(NewElement)
         End If
 
         Return True
@@ -105,13 +105,13 @@ Public Class XMLSettingFile
 
     Public Function ExistSetting(SettingName As String) As Boolean
         Dim Root As XmlElement = DirectCast(FTX.ChildNodes(1), XmlElement)
-        Dim BoolA As Boolean = False
+        Dim Exist As Boolean = False
         For Each Ele As XmlElement In Root.ChildNodes
             If Ele.Name = SettingName Then
-                BoolA = True
+                Exist = True
             End If
         Next
-        Return BoolA
+        Return Exist
     End Function
 
     Public Function Save(File As String)
